@@ -34,6 +34,7 @@ Partial Public Class BaseLANVEVIK
     Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
     Friend WithEvents ButtonBuscar As System.Windows.Forms.Button
     Friend WithEvents ButtonCopiar As System.Windows.Forms.Button
+    Friend WithEvents ButtonPagos As System.Windows.Forms.Button
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -54,6 +55,7 @@ Partial Public Class BaseLANVEVIK
         Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
         Me.ButtonBuscar = New System.Windows.Forms.Button()
         Me.ButtonCopiar = New System.Windows.Forms.Button()
+        Me.ButtonPagos = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'MenuItem1
@@ -172,12 +174,22 @@ Partial Public Class BaseLANVEVIK
         Me.ButtonCopiar.TabIndex = 20
         Me.ButtonCopiar.Text = "Copiar"
         '
+        'ButtonPagos
+        '
+        Me.ButtonPagos.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
+        Me.ButtonPagos.Location = New System.Drawing.Point(6, 266)
+        Me.ButtonPagos.Name = "ButtonPagos"
+        Me.ButtonPagos.Size = New System.Drawing.Size(69, 18)
+        Me.ButtonPagos.TabIndex = 14
+        Me.ButtonPagos.Text = "Pagos"
+        '
         'BaseLANVEVIK
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(240, 268)
+        Me.ClientSize = New System.Drawing.Size(240, 288)
+        Me.Controls.Add(Me.ButtonPagos)
         Me.Controls.Add(Me.ButtonCopiar)
         Me.Controls.Add(Me.ButtonBuscar)
         Me.Controls.Add(Me.ButtonOrigenProd)

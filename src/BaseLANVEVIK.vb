@@ -55,7 +55,7 @@ Partial Public Class BaseLANVEVIK
         Me.Hide()
     End Sub
 
-    Private Sub ButtonPagos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonPagos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPagos.Click
         LANVEVIK_Pago.Show()
         LANVEVIK_Pago.lanvevik = tablaLANVEVIK.Rows(DataGrid1.CurrentRowIndex()).Item(0).tostring.trim
         LANVEVIK_Pago.cargar()
@@ -425,14 +425,14 @@ Partial Public Class BaseLANVEVIK
                     ' All eight images are read from the IMG folder beside the assembly. A
                     ' missing file throws before the port is opened, and the record is still
                     ' closed afterwards.
-                    Dim bmp As Bitmap = New Bitmap(DLLPath(True) & "IMG\E1.bmp")
-                    Dim bmp1 As Bitmap = New Bitmap(DLLPath(True) & "IMG\E2.bmp")
-                    Dim bmp2 As Bitmap = New Bitmap(DLLPath(True) & "IMG\E3.bmp")
-                    Dim bmp3 As Bitmap = New Bitmap(DLLPath(True) & "IMG\E4.bmp")
-                    Dim bmp4 As Bitmap = New Bitmap(DLLPath(True) & "IMG\E5.bmp")
-                    Dim bmp5 As Bitmap = New Bitmap(DLLPath(True) & "IMG\E6.bmp")
-                    Dim bmp6 As Bitmap = New Bitmap(DLLPath(True) & "IMG\E7.bmp")
-                    Dim bmp7 As Bitmap = New Bitmap(DLLPath(True) & "IMG\E8.bmp")
+                    Dim bmp As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E1.bmp", IO.FileMode.Open, IO.FileAccess.Read))
+                    Dim bmp1 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E2.bmp", IO.FileMode.Open, IO.FileAccess.Read))
+                    Dim bmp2 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E3.bmp", IO.FileMode.Open, IO.FileAccess.Read))
+                    Dim bmp3 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E4.bmp", IO.FileMode.Open, IO.FileAccess.Read))
+                    Dim bmp4 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E5.bmp", IO.FileMode.Open, IO.FileAccess.Read))
+                    Dim bmp5 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E6.bmp", IO.FileMode.Open, IO.FileAccess.Read))
+                    Dim bmp6 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E7.bmp", IO.FileMode.Open, IO.FileAccess.Read))
+                    Dim bmp7 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E8.bmp", IO.FileMode.Open, IO.FileAccess.Read))
 
                     Dim largo As Integer = 0
                     ' Each Write may block up to 4 seconds before throwing a TimeoutException,
@@ -1040,8 +1040,9 @@ Partial Public Class BaseLANVEVIK
     End Sub
     Public Function DLLPath(Optional ByVal backSlash As Boolean = False) As String
 
-        ' CodeBase is the assembly path, and its folder is where IMG is looked up.
-        DLLPath = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase.ToString())
+        ' The folder of the assembly, where IMG is looked up. CodeBase is a file: URI, so the
+        ' local path is taken from it.
+        DLLPath = System.IO.Path.GetDirectoryName(New Uri(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase.ToString()).LocalPath)
         ' Pass True to get a trailing separator so file names can be appended directly.
         If backSlash = True Then DLLPath = DLLPath & "\"
 

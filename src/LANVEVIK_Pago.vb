@@ -114,7 +114,7 @@ Public Class LANVEVIK_Pago
             command.CommandText = "DELETE FROM DEFENSA_TRANSITO_PAGOS WHERE CODI_SEDE_SED = @sede AND NUME_LANVEVIK_TRA = @lanvevik"
             command.Parameters.Clear()
             command.Parameters.AddWithValue("@sede", Login.ComboBoxSede.Text.Substring(0, 3))
-            command.Parameters.AddWithValue("@lanvevik", BaseLANVEVIK.tablaLANVEVIK.Rows.Item(Me.DataGrid1.CurrentRowIndex).Item(0).ToString())
+            command.Parameters.AddWithValue("@lanvevik", Me.lanvevik)
             connection.Open()
             command.ExecuteNonQuery()
             connection.Close()

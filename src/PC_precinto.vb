@@ -47,7 +47,7 @@ Public Class PC_precinto
             command.CommandText = "DELETE FROM DEFENSA_PRECINTO WHERE NUME_LANVEVIK_TRA=@Lanvevik"
             ' The shared command may still hold @Sede and @Lanvevik from cargarDelLANVEVIK.
             command.Parameters.Clear()
-            command.Parameters.Add(New SqlCeParameter("@Lanvevik", SqlDbType.NVarChar)).Value = LANVEVIK_Principal.TextBoxNLanvevik.Text.Trim
+            command.Parameters.Add(New SqlCeParameter("@Lanvevik", SqlDbType.NVarChar)).Value = Puesto_Control.TextBoxLANVEVIK.Text.Trim
             connection.Open()
             command.ExecuteNonQuery()
             connection.Close()
@@ -83,7 +83,7 @@ Public Class PC_precinto
                 ' The office code is the first three characters of the selected office, and
                 ' shorter text throws.
                 cmm2.Parameters("@Param1").Value = Login.ComboBoxSede.Text.Substring(0, 3)
-                cmm2.Parameters("@Param2").Value = LANVEVIK_Principal.TextBoxNLanvevik.Text.Trim
+                cmm2.Parameters("@Param2").Value = Puesto_Control.TextBoxLANVEVIK.Text.Trim
                 cmm2.Parameters("@Param3").Value = (tablaPrecinto.Rows(i).Item(0)).ToString.Trim
                 cmm2.Parameters("@Param4").Value = "1"
                 cmm2.ExecuteNonQuery()
@@ -98,7 +98,7 @@ Public Class PC_precinto
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
-        LANVEVIK_Principal.Show()
+        Puesto_Control.Show()
         ' Hide keeps this instance and its seal rows for the next time the form is shown.
         Me.Hide()
     End Sub
@@ -114,7 +114,7 @@ Public Class PC_precinto
             ' created.
             DataGrid1.TableStyles("tablaPrecinto").GridColumnStyles("Precinto").Width = 185
 
-            If LANVEVIK_Principal.MenuItem1.Enabled = False Then
+            If Puesto_Control.MenuItem1.Enabled = False Then
                 ButtonAgregarPre.Enabled = False
                 ButtonEliminarPre.Enabled = False
             Else
@@ -136,7 +136,7 @@ Public Class PC_precinto
             command.CommandText = "SELECT NUME_PREC_TRA FROM DEFENSA_PRECINTO WHERE CODI_SEDE_SED = @Sede AND NUME_LANVEVIK_TRA = @Lanvevik"
             command.Parameters.Clear()
             command.Parameters.Add(New SqlCeParameter("@Sede", SqlDbType.NVarChar)).Value = Login.ComboBoxSede.Text.Substring(0, 3)
-            command.Parameters.Add(New SqlCeParameter("@Lanvevik", SqlDbType.NVarChar)).Value = LANVEVIK_Principal.TextBoxNLanvevik.Text.Trim
+            command.Parameters.Add(New SqlCeParameter("@Lanvevik", SqlDbType.NVarChar)).Value = Puesto_Control.TextBoxLANVEVIK.Text.Trim
             adapter.SelectCommand = command
             ' Without clearing, Fill would append to the table left by the previous load instead
             ' of creating a fresh Tables(0).

@@ -91,7 +91,7 @@ Partial Public Class Puesto_Control
                 ' These loops only find a code if the combo Items were filled beforehand; limpiar
                 ' clears Items, so the lists must be reloaded before the next search.
                 For i = 0 To ComboBoxDptoDestino.Items.Count - 1
-                    If ComboBoxDptoDestino.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(0).ToString) Then
+                    If ComboBoxDptoDestino.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(4).ToString.Trim) Then
                         ComboBoxDptoDestino.SelectedIndex = i
                         ' Setting i to Count ends the loop after the first match, because Next
                         ' raises i past Count - 1. The first item whose text ends with the stored
@@ -102,35 +102,35 @@ Partial Public Class Puesto_Control
                 Next
 
                 For i = 0 To ComboBoxProvDestino.Items.Count - 1
-                    If ComboBoxProvDestino.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(1).ToString.Trim) Then
+                    If ComboBoxProvDestino.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(5).ToString.Trim) Then
                         ComboBoxProvDestino.SelectedIndex = i
                         i = ComboBoxProvDestino.Items.Count
                     End If
                 Next
 
                 For i = 0 To ComboBoxDistDestino.Items.Count - 1
-                    If ComboBoxDistDestino.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(2).ToString.Trim) Then
+                    If ComboBoxDistDestino.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(6).ToString.Trim) Then
                         ComboBoxDistDestino.SelectedIndex = i
                         i = ComboBoxDistDestino.Items.Count
                     End If
                 Next
 
                 For i = 0 To ComboBoxDptoOrigen.Items.Count - 1
-                    If ComboBoxDptoOrigen.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(4).ToString.Trim) Then
+                    If ComboBoxDptoOrigen.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(0).ToString.Trim) Then
                         ComboBoxDptoOrigen.SelectedIndex = i
                         i = ComboBoxDptoOrigen.Items.Count
                     End If
                 Next
 
                 For i = 0 To ComboBoxProvOrigen.Items.Count - 1
-                    If ComboBoxProvOrigen.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(5).ToString.Trim) Then
+                    If ComboBoxProvOrigen.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(1).ToString.Trim) Then
                         ComboBoxProvOrigen.SelectedIndex = i
                         i = ComboBoxProvOrigen.Items.Count
                     End If
                 Next
 
                 For i = 0 To ComboBoxDistOrigen.Items.Count - 1
-                    If ComboBoxDistOrigen.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(6).ToString.Trim) Then
+                    If ComboBoxDistOrigen.Items.Item(i).ToString.EndsWith(dtset.Tables(0).Rows(0).Item(2).ToString.Trim) Then
                         ComboBoxDistOrigen.SelectedIndex = i
                         i = ComboBoxDistOrigen.Items.Count
                     End If
@@ -413,6 +413,120 @@ Partial Public Class Puesto_Control
         Else
             ComboBoxMedSanit.Enabled = False
         End If
+    End Sub
+
+    Private Sub Puesto_Control_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        tablaProd.Columns.Add("Producto")
+        tablaProd.Columns.Add("Unidad")
+        tablaProd.Columns.Add("Cantidad")
+        DataGrid1.DataSource = tablaProd
+    End Sub
+
+    ''' <summary>
+    ''' Fills the form for a record: the next FICHA_ID of the sede, the sede, the date, the open
+    ''' state, and every list that limpiar empties.
+    ''' </summary>
+    Public Sub cargarDatos()
+        Try
+            TextBoxCodSede.Text = Login.ComboBoxSede.Text.Substring(0, 3)
+            TextBoxSedeDesc.Text = Login.ComboBoxSede.Text.Substring(4).Trim
+            TextBoxNFicha.Text = (Val(consultar(coneccionPDA, "SELECT MAX(FICHA_ID) FROM PUESTO_CONTROL_SUP WHERE CODI_SEDE_SED = @p0", TextBoxCodSede.Text).Rows(0).Item(0).ToString) + 1).ToString
+            DateTimePicker1.Value = Date.Now
+            TextBoxEstado.Text = "ABIERTO"
+            cargarTipoLANVEVIK(ComboBoxTipoLANVEVIK)
+            cargarDepartamentos(ComboBoxDptoOrigen, ComboBoxDptoDestino)
+            cargarUso(ComboBoxUso)
+            cargarTipoTrans(ComboBoxTipoTrans)
+            ' Index 1 is the conclusion that calls for a sanitary measure.
+            llenar(ComboBoxConclu, "CONFORME", "NO CONFORME")
+            llenar(ComboBoxMedSanit, "DEC DECOMISO", "RET RETORNO AL ORIGEN", "CUA CUARENTENA", "SAC SACRIFICIO")
+            cargarProductos(ComboBoxProd)
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub ComboBoxDptoOrigen_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDptoOrigen.SelectedIndexChanged
+        cargarProvincias(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
+    End Sub
+
+    Private Sub ComboBoxProvOrigen_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxProvOrigen.SelectedIndexChanged
+        cargarDistritos(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
+    End Sub
+
+    Private Sub ComboBoxDptoDestino_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDptoDestino.SelectedIndexChanged
+        cargarProvincias(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
+    End Sub
+
+    Private Sub ComboBoxProvDestino_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxProvDestino.SelectedIndexChanged
+        cargarDistritos(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
+    End Sub
+
+    ''' <summary>
+    ''' Loads record nficha of the sede, its product lines and its seals, so that Grabar's UPDATE
+    ''' writes back unchanged what was not edited.
+    ''' </summary>
+    Public Sub editarPCI()
+        Try
+            Dim fila As DataRow = consultar(coneccionPDA, "SELECT * FROM PUESTO_CONTROL_SUP WHERE FICHA_ID = @p0 AND CODI_SEDE_SED = @p1", nficha, TextBoxCodSede.Text).Rows(0)
+            TextBoxNFicha.Text = fila("FICHA_ID").ToString
+            TextBoxLANVEVIK.Text = fila("NUME_LANVEVIK_TRA").ToString.Trim
+            If TextBoxLANVEVIK.Text = "" Then
+                RadioButtonLANVEVIK_No.Checked = True
+            Else
+                RadioButtonLANVEVIK_SI.Checked = True
+            End If
+            seleccionar(ComboBoxTipoLANVEVIK, fila("LUGAR_ORIGEN"))
+            seleccionar(ComboBoxDptoOrigen, fila("DEPARTAMENTO_ORIGEN"))
+            seleccionar(ComboBoxProvOrigen, fila("PROVINCIA_ORIGEN"))
+            seleccionar(ComboBoxDistOrigen, fila("DISTRITO_ORIGEN"))
+            seleccionar(ComboBoxDptoDestino, fila("DEPARTAMENTO_DESTINO"))
+            seleccionar(ComboBoxProvDestino, fila("PROVINCIA_DESTINO"))
+            seleccionar(ComboBoxDistDestino, fila("DISTRITO_DESTINO"))
+            seleccionar(ComboBoxUso, fila("USO_PROPOSITO"))
+            seleccionar(ComboBoxTipoTrans, fila("TIPO_TRANSPORTE"))
+            TextBoxCFumiga.Text = fila("CERTIFICADO_FUMIGACION").ToString
+            RadioButtonPre1.Checked = fila("PRECINTO_SEGURIDAD_FLAG").ToString = "S"
+            RadioButtonPre2.Checked = Not RadioButtonPre1.Checked
+            TextBoxNumPrecinto.Text = fila("PRECINTO_SEGURIDAD_NUMERO").ToString
+            TextBoxTransportista.Text = fila("NOMBRE_TRANSPORTISTA").ToString
+            TextBoxTransDNI.Text = fila("DOCUMENTO_IDENTIDAD").ToString
+            TextBoxNumLicencia.Text = fila("NUMERO_LICENCIA").ToString
+            TextBoxPlaca1.Text = fila("PLACA").ToString
+            TextBoxPlaca2.Text = fila("PLACA_1").ToString
+            TextBoxObserv.Text = fila("OBSERVACION").ToString
+            TextBoxEstado.Text = fila("FICHA_ESTADO").ToString
+            TextBoxCodEspe.Text = fila("PERSONAL_ESPECIALISTA").ToString
+            TextBoxProductor.Text = fila("NOMBRE_PRODUCTOR").ToString
+            DateTimePicker1.Value = fila("FECHA_INICIO_EJECUCION")
+            Dim cajas() As TextBox = {TextBoxBovHem, TextBoxBovMac, TextBoxEquHem, TextBoxEquMac, TextBoxOviHem, TextBoxOviMac, TextBoxCapHem, TextBoxCapMac, TextBoxPorHem, TextBoxPorMac, TextBoxCamHem, TextBoxCamMac, TextBoxAves}
+            Dim columnas() As String = {"BOVINO_HEMBRA", "BOVINO_MACHO", "EQUINO_HEMBRA", "EQUINO_MACHO", "OVINO_HEMBRA", "OVINO_MACHO", "CAPRINO_HEMBRA", "CAPRINO_MACHO", "PORCINO_HEMBRA", "PORCINO_MACHO", "CAMELIDOS_HEMBRA", "CAMELIDOS_MACHO", "AVES_TOTAL"}
+            For i = 0 To cajas.Length - 1
+                cajas(i).Text = fila(columnas(i)).ToString
+            Next
+            ComboBoxConclu.SelectedIndex = ComboBoxConclu.Items.IndexOf(fila("CONCLUSION").ToString)
+            ' The measure is stored as the three-character code its item starts with.
+            ComboBoxMedSanit.SelectedIndex = -1
+            For i = 0 To ComboBoxMedSanit.Items.Count - 1
+                If fila("OBSERVADO").ToString <> "" AndAlso ComboBoxMedSanit.Items(i).ToString.StartsWith(fila("OBSERVADO").ToString) Then ComboBoxMedSanit.SelectedIndex = i
+            Next
+
+            tablaProd.Clear()
+            For Each producto As DataRow In consultar(coneccionPDA, "SELECT OG.NOMB_CORT_PRO, OG.CODI_PROD_PRO, OG.UNID_MEDI_PRO, PR.CANTIDAD_PRODUCTO FROM PUESTO_CONTROL_SUP_PRODUCTOS AS PR, PRODUCTOS_ORIGEN_ANIMAL AS OG WHERE PR.FICHA_ID = @p0 AND PR.CODIGO_PRODUCTO = OG.CODI_PROD_PRO ORDER BY PR.SECUENCIAL", nficha).Rows
+                tablaProd.Rows.Add(producto(0).ToString & "                          -" & producto(1).ToString & "-" & producto(2).ToString, producto(2).ToString, producto(3).ToString)
+            Next
+
+            ' Grabar rewrites the seals from the seal form, so the stored ones are loaded there.
+            If RadioButtonPre1.Checked Then
+                PC_precinto.Show()
+                PC_precinto.Hide()
+                PC_precinto.cargar()
+                PC_precinto.tablaPrecinto.Clear()
+                PC_precinto.cargarDelLANVEVIK()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString)
+        End Try
     End Sub
 
 End Class

@@ -17,7 +17,7 @@ Public Class Transacciones
     Private PDAconnection2 = Login.PDAConeccion2
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        url = "http://203.0.113.10/pda/"
+        url = Configuration.ConfigurationManager.AppSettings("ServidorCentral")
         connection.ConnectionString = PDAconnection
         command.Connection = connection
         adapter.SelectCommand = command
@@ -240,7 +240,7 @@ Public Class Transacciones
 
 
 
-        dir = "http://203.0.113.10/pda/cstidescarga.jsp?s=" + p2 + "&f=" + FECHA_DESCARGA + "&i=" + Device_ID.ID.ObtenerIDDispositivo.Replace("-", "")
+        dir = Configuration.ConfigurationManager.AppSettings("ServidorCentral") + "cstidescarga.jsp?s=" + p2 + "&f=" + FECHA_DESCARGA + "&i=" + Device_ID.ID.ObtenerIDDispositivo.Replace("-", "")
         MessageBox.Show(dir)
         Try
             Dim pet As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create(dir), Net.HttpWebRequest)
@@ -1683,7 +1683,7 @@ Public Class Transacciones
         Try
 
             ResponseURL = ""
-            Dim url3 As String = "http://203.0.113.10/pda/versionpda.jsp?m=LANVEVIK"
+            Dim url3 As String = Configuration.ConfigurationManager.AppSettings("ServidorCentral") + "versionpda.jsp?m=LANVEVIK"
             miBrowser = DirectCast(Net.WebRequest.Create(url3), Net.HttpWebRequest)
             myHttpWBR = DirectCast(miBrowser.GetResponse, Net.HttpWebResponse)
             tempStream = New IO.StreamReader(myHttpWBR.GetResponseStream, System.Text.Encoding.Default)
