@@ -3,8 +3,8 @@
 # tests under Xvfb with the device-ID and printer stand-ins loaded.
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build stubs/server/Servidor.vbproj -v q -nologo
-dotnet build tests/Tests.vbproj -v q -nologo
+dotnet build stubs/server/Servidor.vbproj -v q -nologo -clp:ErrorsOnly
+dotnet build tests/Tests.vbproj -v q -nologo -clp:ErrorsOnly
 bin=tests/bin/Debug/net48
 gcc -shared -fPIC -O2 -o "$bin/libcoredll.so" stubs/coredll/coredll.c
 gcc -shared -fPIC -O2 -o "$bin/libptyshim.so" stubs/printer/ptyshim.c -ldl

@@ -428,6 +428,11 @@ Partial Public Class Puesto_Control
     ''' </summary>
     Public Sub cargarDatos()
         Try
+            ' The shared command gets its connection here, as in the other forms' loaders;
+            ' eliminarProductos uses it without setting one.
+            connection.ConnectionString = coneccionPDA
+            command.Connection = connection
+            adapter.SelectCommand = command
             TextBoxCodSede.Text = Login.ComboBoxSede.Text.Substring(0, 3)
             TextBoxSedeDesc.Text = Login.ComboBoxSede.Text.Substring(4).Trim
             TextBoxNFicha.Text = (Val(consultar(coneccionPDA, "SELECT MAX(FICHA_ID) FROM PUESTO_CONTROL_SUP WHERE CODI_SEDE_SED = @p0", TextBoxCodSede.Text).Rows(0).Item(0).ToString) + 1).ToString
