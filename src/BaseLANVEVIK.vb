@@ -165,7 +165,8 @@ Partial Public Class BaseLANVEVIK
                         End If
                     End If
                 Next
-                DataGrid1.CurrentCell = New DataGridCell(DataGrid1.VisibleRowCount - 1, 0)
+                ' The last visible certificate: under Mono the grid's row for adding counts as visible.
+                DataGrid1.CurrentCell = New DataGridCell(Math.Min(DataGrid1.VisibleRowCount, tablaLANVEVIK.Rows.Count) - 1, 0)
                 MenuItem1.Text = "Editar"
             Else
                 ' Nuevo is enabled only here, with no certificates at all, or when a closed or
@@ -1008,7 +1009,7 @@ Partial Public Class BaseLANVEVIK
                             End If
                         End If
                     Next
-                    DataGrid1.CurrentCell = New DataGridCell(DataGrid1.VisibleRowCount - 1, 0)
+                    DataGrid1.CurrentCell = New DataGridCell(Math.Min(DataGrid1.VisibleRowCount, tablaLANVEVIK.Rows.Count) - 1, 0)
                     MenuItem1.Text = "Editar"
                 Else
                     MessageBox.Show("No hay")

@@ -23,7 +23,7 @@ Public Class LANVEVIK_Identificacion
         TextBoxSedeDesc.Text = Login.ComboBoxSede.Text.Substring(4).Trim
         TextBoxNLanvevik.Text = lanvevik
         llenar(ComboBoxEspecie, consultar(coneccionPDA, "SELECT NOMB_ESPE_ANI, ESPE_ANIM_ANI FROM ESPECIES_ANIMALES ORDER BY NOMB_ESPE_ANI"))
-        ComboBoxRaza.Items.Clear()
+        vaciar(ComboBoxRaza)
         llenar(ComboBoxSexo, "Hembra" & Space(60) & "H", "Macho" & Space(60) & "M")
         cargarPaises(ComboBoxPais)
         cargarDepartamentos(ComboBoxDpto)

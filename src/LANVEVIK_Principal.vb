@@ -55,6 +55,8 @@ Public Class LANVEVIK_Principal
         cargarTipoTrans(ComboBoxTipoTrans)
         cargarUso(ComboBoxUso)
         cargarDepartamentos(ComboBoxDptoOrigen, ComboBoxDptoDestino)
+        cargarProvincias(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
+        cargarProvincias(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
         cargarProductos(ComboBoxProd)
     End Sub
 
@@ -184,7 +186,7 @@ Public Class LANVEVIK_Principal
         For Each pagina As TabPage In TabControl1.TabPages
             For Each control As Control In pagina.Controls
                 If TypeOf control Is TextBox Then control.Text = ""
-                If TypeOf control Is ComboBox Then CType(control, ComboBox).Items.Clear()
+                If TypeOf control Is ComboBox Then vaciar(control)
             Next
         Next
         tablaProd.Clear()

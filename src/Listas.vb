@@ -31,16 +31,25 @@ Public Module Listas
         End Try
     End Function
 
+    ''' <summary>
+    ''' Empties a list and its text, as the device does; under Mono, Items.Clear leaves the text
+    ''' of the last chosen item behind.
+    ''' </summary>
+    Public Sub vaciar(ByVal combo As ComboBox)
+        combo.Items.Clear()
+        combo.Text = ""
+    End Sub
+
     ''' <summary>Fills a combo with "name ... code" items, one per row of name and code.</summary>
     Public Sub llenar(ByVal combo As ComboBox, ByVal filas As DataTable)
-        combo.Items.Clear()
+        vaciar(combo)
         For Each fila As DataRow In filas.Rows
             combo.Items.Add(fila.Item(0).ToString.Trim & Space(60) & fila.Item(1).ToString.Trim)
         Next
     End Sub
 
     Public Sub llenar(ByVal combo As ComboBox, ByVal ParamArray items() As String)
-        combo.Items.Clear()
+        vaciar(combo)
         combo.Items.AddRange(items)
     End Sub
 
@@ -54,7 +63,7 @@ Public Module Listas
     ''' <summary>The provinces of the department chosen in dpto; the districts are emptied.</summary>
     Public Sub cargarProvincias(ByVal dpto As ComboBox, ByVal prov As ComboBox, ByVal dist As ComboBox)
         llenar(prov, consultar(Login.PDAConeccion, "SELECT NOMB_PROV_TPR, CODI_PROV_TPR FROM TPROVINCIAS WHERE CODI_DEPA_DPT = @p0 ORDER BY NOMB_PROV_TPR", codigo(dpto, 2)))
-        dist.Items.Clear()
+        vaciar(dist)
     End Sub
 
     Public Sub cargarDistritos(ByVal dpto As ComboBox, ByVal prov As ComboBox, ByVal dist As ComboBox)
@@ -67,7 +76,7 @@ Public Module Listas
 
     ''' <summary>Animal products as "NAME -code-unit", the form Puesto_Control's search builds.</summary>
     Public Sub cargarProductos(ByVal combo As ComboBox)
-        combo.Items.Clear()
+        vaciar(combo)
         For Each fila As DataRow In consultar(Login.PDAConeccion, "SELECT CODI_PROD_PRO, NOMB_CORT_PRO, UNID_MEDI_PRO FROM PRODUCTOS_ORIGEN_ANIMAL ORDER BY NOMB_CORT_PRO").Rows
             combo.Items.Add(fila.Item(1).ToString & "                          -" & fila.Item(0).ToString & "-" & fila.Item(2).ToString)
         Next

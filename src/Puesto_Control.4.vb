@@ -440,6 +440,8 @@ Partial Public Class Puesto_Control
             TextBoxEstado.Text = "ABIERTO"
             cargarTipoLANVEVIK(ComboBoxTipoLANVEVIK)
             cargarDepartamentos(ComboBoxDptoOrigen, ComboBoxDptoDestino)
+            cargarProvincias(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
+            cargarProvincias(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
             cargarUso(ComboBoxUso)
             cargarTipoTrans(ComboBoxTipoTrans)
             ' Index 1 is the conclusion that calls for a sanitary measure.

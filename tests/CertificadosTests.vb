@@ -51,6 +51,7 @@ Public Class CertificadosTests
                    Assert.Equal({"L024010001", "L024010002"}, .tablaLANVEVIK.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
                End With
            End Sub)
+        Assert.DoesNotContain(Mensajes, Function(m) m.Contains("Exception"))
     End Sub
 
     <Fact>
@@ -130,7 +131,7 @@ Public Class CertificadosTests
         Reiniciar()
         Validado()
         Certificado("L024010001", "A")
-        Certificado("L024010002", "A", "C")
+        Certificado("L024010000", "A", "C")
         Dim antes = Fila("L024010001")
         Ui(Sub()
                AbrirLista()
@@ -144,7 +145,7 @@ Public Class CertificadosTests
                    .MenuItem1.PerformClick()
                    Assert.Equal("Nuevo LANVEVIK", .Text)
                End With
-               Elegir("L024010002")
+               Elegir("L024010000")
                Formas.BaseLANVEVIK.MenuItem1.PerformClick()
                With Formas.LANVEVIK_Principal
                    Assert.Equal("CARLOS ROJAS DIAZ", .TextBoxTransportista.Text)
