@@ -15,6 +15,7 @@ Public Class LANVEVIK_Identificacion
             tablaAnimal.Columns.Add(columna)
         Next
         DataGrid1.DataSource = tablaAnimal
+        encadenar(ComboBoxDpto, ComboBoxProv, ComboBoxDist, ComboBoxPais)
     End Sub
 
     ''' <summary>The header and the lists; the breeds follow the chosen species.</summary>
@@ -41,18 +42,6 @@ Public Class LANVEVIK_Identificacion
 
     Private Sub ComboBoxEspecie_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEspecie.SelectedIndexChanged
         llenar(ComboBoxRaza, consultar(coneccionPDA, "SELECT NOMB_RAZA_RAZ, RAZA_ANIM_RAZ FROM RAZAS_ANIMALES WHERE ESPE_ANIM_ANI = @p0 ORDER BY NOMB_RAZA_RAZ", codigo(ComboBoxEspecie, 2)))
-    End Sub
-
-    Private Sub ComboBoxPais_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxPais.SelectedIndexChanged
-        nacional(ComboBoxPais, ComboBoxDpto, ComboBoxProv, ComboBoxDist)
-    End Sub
-
-    Private Sub ComboBoxDpto_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDpto.SelectedIndexChanged
-        cargarProvincias(ComboBoxDpto, ComboBoxProv, ComboBoxDist)
-    End Sub
-
-    Private Sub ComboBoxProv_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxProv.SelectedIndexChanged
-        cargarDistritos(ComboBoxDpto, ComboBoxProv, ComboBoxDist)
     End Sub
 
     ''' <summary>

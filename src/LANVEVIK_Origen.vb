@@ -7,6 +7,10 @@ Public Class LANVEVIK_Origen
     Public lanvevik As String
     Dim coneccionPDA As String = Login.PDAConeccion
 
+    Private Sub LANVEVIK_Origen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        encadenar(ComboBoxDpto, ComboBoxProv, ComboBoxDist, ComboBoxPais)
+    End Sub
+
     ''' <summary>The header and the lists, for a certificate with no origin yet.</summary>
     Public Sub cargar()
         TextBoxCodSede.Text = Login.ComboBoxSede.Text.Substring(0, 3)
@@ -24,18 +28,6 @@ Public Class LANVEVIK_Origen
         seleccionar(ComboBoxDpto, fila(1))
         seleccionar(ComboBoxProv, fila(2))
         seleccionar(ComboBoxDist, fila(3))
-    End Sub
-
-    Private Sub ComboBoxPais_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxPais.SelectedIndexChanged
-        nacional(ComboBoxPais, ComboBoxDpto, ComboBoxProv, ComboBoxDist)
-    End Sub
-
-    Private Sub ComboBoxDpto_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDpto.SelectedIndexChanged
-        cargarProvincias(ComboBoxDpto, ComboBoxProv, ComboBoxDist)
-    End Sub
-
-    Private Sub ComboBoxProv_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxProv.SelectedIndexChanged
-        cargarDistritos(ComboBoxDpto, ComboBoxProv, ComboBoxDist)
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click

@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class LANVEVIK_Principal
 
-    Public tablaProd As New DataTable("tablaProd", "tablaProd")
+    Dim tablaProd As New DataTable("tablaProd", "tablaProd")
     Dim coneccionPDA As String = Login.PDAConeccion
     Dim titulo As String
 
@@ -22,6 +22,8 @@ Public Class LANVEVIK_Principal
         tablaProd.Columns.Add("Unidad")
         tablaProd.Columns.Add("Cantidad")
         DataGrid1.DataSource = tablaProd
+        encadenar(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
+        encadenar(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
     End Sub
 
     ''' <summary>The text inputs and the DEFENSA_TRANSITO columns they hold.</summary>
@@ -203,22 +205,6 @@ Public Class LANVEVIK_Principal
         Bucar_CBE.Show()
         Bucar_CBE.cargarNuevos()
         Me.Hide()
-    End Sub
-
-    Private Sub ComboBoxDptoOrigen_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDptoOrigen.SelectedIndexChanged
-        cargarProvincias(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
-    End Sub
-
-    Private Sub ComboBoxProvOrigen_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxProvOrigen.SelectedIndexChanged
-        cargarDistritos(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
-    End Sub
-
-    Private Sub ComboBoxDptoDestino_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDptoDestino.SelectedIndexChanged
-        cargarProvincias(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
-    End Sub
-
-    Private Sub ComboBoxProvDestino_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxProvDestino.SelectedIndexChanged
-        cargarDistritos(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
     End Sub
 
     Private Sub ButtonAgregarProd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAgregarProd.Click

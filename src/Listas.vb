@@ -70,6 +70,16 @@ Public Module Listas
         llenar(dist, consultar(Login.PDAConeccion, "SELECT NOMB_DIST_TDI, CODI_DIST_TDI FROM TDISTRITOS WHERE CODI_DEPA_DPT = @p0 AND CODI_PROV_TPR = @p1 ORDER BY NOMB_DIST_TDI", codigo(dpto, 2), codigo(prov, 2)))
     End Sub
 
+    ''' <summary>
+    ''' Joins a place's lists: choosing the department loads its provinces, choosing the province
+    ''' its districts; with a country list, the place applies only to 4028.
+    ''' </summary>
+    Public Sub encadenar(ByVal dpto As ComboBox, ByVal prov As ComboBox, ByVal dist As ComboBox, Optional ByVal pais As ComboBox = Nothing)
+        AddHandler dpto.SelectedIndexChanged, Sub() cargarProvincias(dpto, prov, dist)
+        AddHandler prov.SelectedIndexChanged, Sub() cargarDistritos(dpto, prov, dist)
+        If pais IsNot Nothing Then AddHandler pais.SelectedIndexChanged, Sub() nacional(pais, dpto, prov, dist)
+    End Sub
+
     Public Sub cargarPaises(ByVal combo As ComboBox)
         llenar(combo, consultar(Login.PDAConeccion, "SELECT NOMB_PAIS_TPA, CODI_PAIS_TPA FROM TPAISES ORDER BY NOMB_PAIS_TPA"))
     End Sub

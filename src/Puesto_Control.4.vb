@@ -420,6 +420,8 @@ Partial Public Class Puesto_Control
         tablaProd.Columns.Add("Unidad")
         tablaProd.Columns.Add("Cantidad")
         DataGrid1.DataSource = tablaProd
+        encadenar(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
+        encadenar(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
     End Sub
 
     ''' <summary>
@@ -451,22 +453,6 @@ Partial Public Class Puesto_Control
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         End Try
-    End Sub
-
-    Private Sub ComboBoxDptoOrigen_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDptoOrigen.SelectedIndexChanged
-        cargarProvincias(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
-    End Sub
-
-    Private Sub ComboBoxProvOrigen_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxProvOrigen.SelectedIndexChanged
-        cargarDistritos(ComboBoxDptoOrigen, ComboBoxProvOrigen, ComboBoxDistOrigen)
-    End Sub
-
-    Private Sub ComboBoxDptoDestino_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDptoDestino.SelectedIndexChanged
-        cargarProvincias(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
-    End Sub
-
-    Private Sub ComboBoxProvDestino_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxProvDestino.SelectedIndexChanged
-        cargarDistritos(ComboBoxDptoDestino, ComboBoxProvDestino, ComboBoxDistDestino)
     End Sub
 
     ''' <summary>
