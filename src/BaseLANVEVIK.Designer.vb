@@ -22,7 +22,7 @@ Partial Public Class BaseLANVEVIK
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ComboBoxTipoBuscar As System.Windows.Forms.ComboBox
     Friend WithEvents TextBoxBuscar As System.Windows.Forms.TextBox
-    Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGrid1 As Grilla
     Friend WithEvents ButtonNuevo As System.Windows.Forms.Button
     Friend WithEvents ButtonIdentificacion As System.Windows.Forms.Button
     Friend WithEvents ButtonEliminar As System.Windows.Forms.Button
@@ -45,7 +45,7 @@ Partial Public Class BaseLANVEVIK
         Me.Label1 = New System.Windows.Forms.Label()
         Me.ComboBoxTipoBuscar = New System.Windows.Forms.ComboBox()
         Me.TextBoxBuscar = New System.Windows.Forms.TextBox()
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid()
+        Me.DataGrid1 = New Grilla()
         Me.ButtonNuevo = New System.Windows.Forms.Button()
         Me.ButtonIdentificacion = New System.Windows.Forms.Button()
         Me.ButtonEliminar = New System.Windows.Forms.Button()

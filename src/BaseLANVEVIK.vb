@@ -167,7 +167,8 @@ Partial Public Class BaseLANVEVIK
                 Next
                 ' The last visible certificate: under Mono the grid's row for adding counts as visible.
                 DataGrid1.CurrentCell = New DataGridCell(Math.Min(DataGrid1.VisibleRowCount, tablaLANVEVIK.Rows.Count) - 1, 0)
-                MenuItem1.Text = "Editar"
+                ' The menu and buttons follow the selected row's state, also when the cell did not move.
+                DataGrid1_CurrentCellChanged(DataGrid1, EventArgs.Empty)
             Else
                 ' Nuevo is enabled only here, with no certificates at all, or when a closed or
                 ' voided record is selected. It stays off while an open one is selected.
@@ -318,6 +319,9 @@ Partial Public Class BaseLANVEVIK
             Dim command As New SqlCeCommand
             Dim dtset As New DataSet
 
+            ' The selected certificate, whose animal and product rows go with it.
+            Dim lanvevik As String = tablaLANVEVIK.Rows(DataGrid1.CurrentRowIndex()).Item(0).ToString.Trim
+
             connection.ConnectionString = coneccionPDA
             command.Connection = connection
             If MessageBox.Show("Se eliminará permanentemente el registro seleccionado...  " & Chr(13) + Chr(10) & "¿DESEA CONTINUAR?", "?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.OK Then
@@ -326,33 +330,33 @@ Partial Public Class BaseLANVEVIK
                 command.CommandText = "DELETE FROM DEFENSA_TRANSITO WHERE CODI_SEDE_SED = @sede AND NUME_LANVEVIK_TRA= @lanvevik AND PDA = '1'"
                 command.Parameters.Clear()
                 command.Parameters.AddWithValue("@sede", Login.ComboBoxSede.Text.Substring(0, 3))
-                command.Parameters.AddWithValue("@lanvevik", tablaLANVEVIK.Rows(DataGrid1.CurrentRowIndex()).Item(0).tostring.trim)
+                command.Parameters.AddWithValue("@lanvevik", lanvevik)
                 connection.Open()
                 If command.ExecuteNonQuery() = 0 Then
                     MessageBox.Show("No se puede eliminar el Registro porque ya esta registrado en el servidor de ELLADEX...")
                 End If
                 connection.Close()
-                cargar()
                 Try
                     command.CommandText = "DELETE FROM DEFENSA_TRANSITO_ANIMAL WHERE CODI_SEDE_SED = @sede AND NUME_LANVEVIK_TRA= @lanvevik AND PDA = '1'"
                     command.Parameters.Clear()
                     command.Parameters.AddWithValue("@sede", Login.ComboBoxSede.Text.Substring(0, 3))
-                    command.Parameters.AddWithValue("@lanvevik", tablaLANVEVIK.Rows(DataGrid1.CurrentRowIndex()).Item(0).tostring.trim)
+                    command.Parameters.AddWithValue("@lanvevik", lanvevik)
                     connection.Open()
+                    command.ExecuteNonQuery()
                     connection.Close()
-                    cargar()
                 Catch ex As Exception
                 End Try
                 Try
                     command.CommandText = "DELETE FROM DEFENSA_TRANSITO_PRODUCTOS WHERE CODI_SEDE_SED = @sede AND NUME_LANVEVIK_TRA= @lanvevik AND PDA = '1'"
                     command.Parameters.Clear()
                     command.Parameters.AddWithValue("@sede", Login.ComboBoxSede.Text.Substring(0, 3))
-                    command.Parameters.AddWithValue("@lanvevik", tablaLANVEVIK.Rows(DataGrid1.CurrentRowIndex()).Item(0).tostring.trim)
+                    command.Parameters.AddWithValue("@lanvevik", lanvevik)
                     connection.Open()
+                    command.ExecuteNonQuery()
                     connection.Close()
-                    cargar()
                 Catch ex As Exception
                 End Try
+                cargar()
             End If
 
         Catch ex As Exception
@@ -417,9 +421,9 @@ Partial Public Class BaseLANVEVIK
                 dtset.Tables.Clear()
                 adapter.Fill(dtset)
 
-                ' The closing update after this block runs whether or not printing succeeded.
-                ' This Catch only reports the error, so the record is still set to 'C' after a
-                ' failed print.
+                ' The closing update after this block runs for an original whether or not
+                ' printing succeeded. This Catch only reports the error, so the record is still
+                ' set to 'C' after a failed print.
                 Try
 
                     Dim sb As New StringBuilder()
@@ -677,7 +681,7 @@ Partial Public Class BaseLANVEVIK
                             dtset1.Tables.Clear()
                             adapter.Fill(dtset1)
                             sb.Append("TEXT ARIALBOL.CPF 0 15 " & posY & " PAÍS ORIGEN: " & vbCrLf)
-                            sb.Append("TEXT ARIAL7PT.CPF 0 160 " & posY & "" & dtset1.Tables(0).Rows(0).Item(0).ToString.Trim & vbCrLf)
+                            sb.Append("TEXT ARIAL7PT.CPF 0 160 " & posY & " " & dtset1.Tables(0).Rows(0).Item(0).ToString.Trim & vbCrLf)
 
                             posY = (Val(posY) + 40).ToString
                         Else
@@ -693,14 +697,14 @@ Partial Public Class BaseLANVEVIK
                             adapter.Fill(dtset1)
 
                             sb.Append("TEXT ARIALBOL.CPF 0 15 " & posY & " DPTO:  " & vbCrLf)
-                            sb.Append("TEXT ARIAL7PT.CPF 0 90 " & posY & "" & dtset1.Tables(0).Rows(0).Item(0).ToString.Trim & vbCrLf)
+                            sb.Append("TEXT ARIAL7PT.CPF 0 90 " & posY & " " & dtset1.Tables(0).Rows(0).Item(0).ToString.Trim & vbCrLf)
 
                             sb.Append("TEXT ARIALBOL.CPF 0 400 " & posY & " PROV:  " & vbCrLf)
-                            sb.Append("TEXT ARIAL7PT.CPF 0 475 " & posY & "" & dtset1.Tables(0).Rows(0).Item(1).ToString.Trim & vbCrLf)
+                            sb.Append("TEXT ARIAL7PT.CPF 0 475 " & posY & " " & dtset1.Tables(0).Rows(0).Item(1).ToString.Trim & vbCrLf)
 
                             posY = (Val(posY) + 25).ToString
                             sb.Append("TEXT ARIALBOL.CPF 0 15 " & posY & " DIST:  " & vbCrLf)
-                            sb.Append("TEXT ARIAL7PT.CPF 0 90 " & posY & "" & dtset1.Tables(0).Rows(0).Item(2).ToString.Trim & vbCrLf)
+                            sb.Append("TEXT ARIAL7PT.CPF 0 90 " & posY & " " & dtset1.Tables(0).Rows(0).Item(2).ToString.Trim & vbCrLf)
 
                             posY = (Val(posY) + 40).ToString
 
@@ -808,7 +812,7 @@ Partial Public Class BaseLANVEVIK
                         posY = (Val(posY) + 28).ToString
                     End If
 
-                    sb.Append("BARCODE 128 1 1 50 20 " & posY & "" & dtset.Tables(0).Rows(0).Item(1).ToString.Trim & vbCrLf)
+                    sb.Append("BARCODE 128 1 1 50 20 " & posY & " " & dtset.Tables(0).Rows(0).Item(1).ToString.Trim & vbCrLf)
 
                     ' The copy line goes 150 below the barcode start.
                     posY = (Val(posY) + 150).ToString
@@ -851,16 +855,18 @@ Partial Public Class BaseLANVEVIK
                 End Try
 
 
-                'Cerrando datos
-                command.CommandText = "UPDATE DEFENSA_TRANSITO SET FLAG_ESTA_TRA = 'C' WHERE CODI_SEDE_SED = @sede AND NUME_LANVEVIK_TRA= @lanvevik AND PDA = '1'"
-                command.Parameters.Clear()
-                command.Parameters.AddWithValue("@sede", Login.ComboBoxSede.Text.Substring(0, 3))
-                command.Parameters.AddWithValue("@lanvevik", tablaLANVEVIK.Rows(DataGrid1.CurrentRowIndex()).Item(0).tostring.trim)
+                'Cerrando datos: only the original closes the record; a copy leaves its state.
+                If tipo = "Original" Then
+                    command.CommandText = "UPDATE DEFENSA_TRANSITO SET FLAG_ESTA_TRA = 'C' WHERE CODI_SEDE_SED = @sede AND NUME_LANVEVIK_TRA= @lanvevik AND PDA = '1'"
+                    command.Parameters.Clear()
+                    command.Parameters.AddWithValue("@sede", Login.ComboBoxSede.Text.Substring(0, 3))
+                    command.Parameters.AddWithValue("@lanvevik", tablaLANVEVIK.Rows(DataGrid1.CurrentRowIndex()).Item(0).tostring.trim)
 
-                connection.Open()
-                If command.ExecuteNonQuery() = 0 Then
+                    connection.Open()
+                    If command.ExecuteNonQuery() = 0 Then
+                    End If
+                    connection.Close()
                 End If
-                connection.Close()
                 cargar()
 
             End If
@@ -1010,7 +1016,7 @@ Partial Public Class BaseLANVEVIK
                         End If
                     Next
                     DataGrid1.CurrentCell = New DataGridCell(Math.Min(DataGrid1.VisibleRowCount, tablaLANVEVIK.Rows.Count) - 1, 0)
-                    MenuItem1.Text = "Editar"
+                    DataGrid1_CurrentCellChanged(DataGrid1, EventArgs.Empty)
                 Else
                     MessageBox.Show("No hay")
                 End If

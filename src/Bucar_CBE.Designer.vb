@@ -26,7 +26,7 @@ Partial Class Bucar_CBE
         Me.Label1 = New System.Windows.Forms.Label
         Me.TextBoxBuscar = New System.Windows.Forms.TextBox
         Me.ButtonBuscar = New System.Windows.Forms.Button
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid
+        Me.DataGrid1 = New Grilla
         Me.ButtonNuevo = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
@@ -107,6 +107,6 @@ Partial Class Bucar_CBE
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TextBoxBuscar As System.Windows.Forms.TextBox
     Friend WithEvents ButtonBuscar As System.Windows.Forms.Button
-    Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGrid1 As Grilla
     Friend WithEvents ButtonNuevo As System.Windows.Forms.Button
 End Class

@@ -54,7 +54,7 @@ Partial Class LANVEVIK_Identificacion
         Me.Label13 = New System.Windows.Forms.Label
         Me.ComboBoxDist = New System.Windows.Forms.ComboBox
         Me.ButtonAgregar = New System.Windows.Forms.Button
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid
+        Me.DataGrid1 = New Grilla
         Me.ButtonEditar = New System.Windows.Forms.Button
         Me.ButtonEliminar = New System.Windows.Forms.Button
         Me.TabControl1.SuspendLayout()
@@ -433,7 +433,7 @@ Partial Class LANVEVIK_Identificacion
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents ComboBoxDist As System.Windows.Forms.ComboBox
     Friend WithEvents ButtonAgregar As System.Windows.Forms.Button
-    Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGrid1 As Grilla
     Friend WithEvents ButtonEditar As System.Windows.Forms.Button
     Friend WithEvents ButtonEliminar As System.Windows.Forms.Button
 End Class

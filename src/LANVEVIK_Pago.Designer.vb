@@ -44,7 +44,7 @@ Partial Class LANVEVIK_Pago
         Me.Label8 = New System.Windows.Forms.Label
         Me.ButtonEliminar = New System.Windows.Forms.Button
         Me.ButtonAgregar = New System.Windows.Forms.Button
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid
+        Me.DataGrid1 = New Grilla
         Me.SuspendLayout()
         '
         'mainMenu1
@@ -296,6 +296,6 @@ Partial Class LANVEVIK_Pago
     Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
     Friend WithEvents ButtonEliminar As System.Windows.Forms.Button
     Friend WithEvents ButtonAgregar As System.Windows.Forms.Button
-    Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGrid1 As Grilla
 
 End Class

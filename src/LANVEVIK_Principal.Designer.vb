@@ -114,7 +114,7 @@ Partial Class LANVEVIK_Principal
         Me.TextBoxCanPro = New System.Windows.Forms.TextBox
         Me.ButtonAgregarProd = New System.Windows.Forms.Button
         Me.ButtonEliminarProd = New System.Windows.Forms.Button
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid
+        Me.DataGrid1 = New Grilla
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         Me.TabPage2.SuspendLayout()
@@ -1080,5 +1080,5 @@ Partial Class LANVEVIK_Principal
     Friend WithEvents TextBoxCanPro As System.Windows.Forms.TextBox
     Friend WithEvents ButtonAgregarProd As System.Windows.Forms.Button
     Friend WithEvents ButtonEliminarProd As System.Windows.Forms.Button
-    Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGrid1 As Grilla
 End Class

@@ -202,6 +202,7 @@ Public Class LANVEVIK_Principal
     ''' <summary>Opens the registry search for the holder, the carrier or the slaughterhouse of destination.</summary>
     Private Sub ButtonBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBuscarResp.Click, ButtonBuscarTrans.Click, ButtonBuscarCBE.Click
         Bucar_CBE.tipo = If(sender Is ButtonBuscarResp, "R", If(sender Is ButtonBuscarTrans, "T", "C"))
+        Bucar_CBE.TextBoxBuscar.Text = ""
         Bucar_CBE.Show()
         Bucar_CBE.cargarNuevos()
         Me.Hide()

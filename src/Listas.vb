@@ -33,9 +33,11 @@ Public Module Listas
 
     ''' <summary>
     ''' Empties a list and its text, as the device does; under Mono, Items.Clear leaves the text
-    ''' of the last chosen item behind.
+    ''' of the last chosen item behind. The list takes no typed text and shows a chosen item from
+    ''' its name, as the device's default style does; Mono's default is an editable box.
     ''' </summary>
     Public Sub vaciar(ByVal combo As ComboBox)
+        combo.DropDownStyle = ComboBoxStyle.DropDownList
         combo.Items.Clear()
         combo.Text = ""
     End Sub

@@ -23,7 +23,7 @@ Partial Class PC_precinto
         Me.mainMenu1 = New System.Windows.Forms.MainMenu()
         Me.MenuItem1 = New System.Windows.Forms.MenuItem()
         Me.Label12 = New System.Windows.Forms.Label()
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid()
+        Me.DataGrid1 = New Grilla()
         Me.TextBoxPrecinto = New System.Windows.Forms.TextBox()
         Me.Label15 = New System.Windows.Forms.Label()
         Me.ButtonAgregarPre = New System.Windows.Forms.Button()
@@ -109,7 +109,7 @@ Partial Class PC_precinto
     End Sub
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
     Friend WithEvents Label12 As System.Windows.Forms.Label
-    Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGrid1 As Grilla
     Friend WithEvents TextBoxPrecinto As System.Windows.Forms.TextBox
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents ButtonAgregarPre As System.Windows.Forms.Button

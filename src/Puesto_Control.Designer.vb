@@ -117,7 +117,7 @@ Partial Public Class Puesto_Control
         Me.ButtonEliminarProd = New System.Windows.Forms.Button
         Me.ButtonEditarProd = New System.Windows.Forms.Button
         Me.ButtonAgregarProd = New System.Windows.Forms.Button
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid
+        Me.DataGrid1 = New Grilla
         Me.DataGridTableStyle1 = New System.Windows.Forms.DataGridTableStyle
         Me.Label52 = New System.Windows.Forms.Label
         Me.TabControl1.SuspendLayout()

@@ -53,7 +53,7 @@ Partial Public Class Puesto_Control
     Friend WithEvents ButtonEliminarProd As Button
     Friend WithEvents ButtonEditarProd As Button
     Friend WithEvents ButtonAgregarProd As Button
-    Friend WithEvents DataGrid1 As DataGrid
+    Friend WithEvents DataGrid1 As Grilla
     Friend WithEvents DataGridTableStyle1 As DataGridTableStyle
     Friend WithEvents RadioButtonLANVEVIK_No As RadioButton
     Friend WithEvents RadioButtonLANVEVIK_SI As RadioButton

@@ -24,7 +24,7 @@ Partial Class TransitoGeneral
     Private Sub InitializeComponent()
         Me.mainMenu1 = New System.Windows.Forms.MainMenu
         Me.MenuItem1 = New System.Windows.Forms.MenuItem
-        Me.DataGrid1 = New System.Windows.Forms.DataGrid
+        Me.DataGrid1 = New Grilla
         Me.TextBoxBuscar = New System.Windows.Forms.TextBox
         Me.ComboBoxTipoBuscar = New System.Windows.Forms.ComboBox
         Me.Label1 = New System.Windows.Forms.Label
@@ -110,7 +110,7 @@ Partial Class TransitoGeneral
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DataGrid1 As System.Windows.Forms.DataGrid
+    Friend WithEvents DataGrid1 As Grilla
     Friend WithEvents TextBoxBuscar As System.Windows.Forms.TextBox
     Friend WithEvents ComboBoxTipoBuscar As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -34,6 +34,8 @@ Public Class CertificadosTests
                With Formas.BaseLANVEVIK
                    Assert.Equal({"L024010001|ABIERTO|ANIMAL", "L024010002|CERRADO|PRODUCTO", "L024020003|ANULADO|ANIMAL"},
                                 .tablaLANVEVIK.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1) & "|" & r(2)))
+                   ' The last row is selected, and a voided one only opens to be seen.
+                   Assert.Equal("Ver", .MenuItem1.Text)
                    Elegir("L024010001")
                    Assert.Equal("Editar", .MenuItem1.Text)
                    Assert.True(.ButtonEliminar.Enabled)
@@ -49,6 +51,7 @@ Public Class CertificadosTests
                    .TextBoxBuscar.Text = "L02401"
                    .ButtonBuscar.PerformClick()
                    Assert.Equal({"L024010001", "L024010002"}, .tablaLANVEVIK.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+                   Assert.Equal("Ver", .MenuItem1.Text)
                End With
            End Sub)
         Assert.DoesNotContain(Mensajes, Function(m) m.Contains("Exception"))
@@ -81,6 +84,9 @@ Public Class CertificadosTests
                End With
                With Formas.Bucar_CBE
                    Assert.True(.Visible)
+                   ' The next search, of slaughterhouses, starts again from the full list.
+                   .TextBoxBuscar.Text = "GANADERA"
+                   .ButtonBuscar.PerformClick()
                    .DataGrid1.CurrentRowIndex = 0
                    .MenuItem1.PerformClick()
                End With
@@ -109,6 +115,8 @@ Public Class CertificadosTests
                Formas.Bucar_CBE.MenuItem1.PerformClick()
                With Formas.LANVEVIK_Principal
                    Assert.StartsWith("CAYMA", .ComboBoxDistDestino.Text)
+                   ' The lists take no typed text, as on the device.
+                   Assert.Equal(ComboBoxStyle.DropDownList, .ComboBoxDistDestino.DropDownStyle)
                    .ComboBoxDptoOrigen.SelectedIndex = 2
                    .ComboBoxProvOrigen.SelectedIndex = 1
                    .ComboBoxDistOrigen.SelectedIndex = 1
@@ -181,12 +189,29 @@ Public Class CertificadosTests
     End Sub
 
     <Fact>
-    Public Sub Eliminar_borra_solo_un_registro_del_dispositivo_y_avisa_si_ya_esta_en_el_servidor()
+    Public Sub Con_la_lista_vacia_Editar_pide_un_registro()
+        Reiniciar()
+        Validado()
+        Ui(Sub()
+               AbrirLista()
+               Formas.BaseLANVEVIK.MenuItem1.PerformClick()
+               Assert.False(Formas.LANVEVIK_Principal.Visible)
+           End Sub)
+        Assert.Equal({"No hay", "Selecciones un Registro"}, Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub Eliminar_borra_solo_un_registro_del_dispositivo_con_sus_filas_y_avisa_si_ya_esta_en_el_servidor()
         Reiniciar()
         Validado()
         Certificado("L024010001", "A")
         Certificado("L024010002", "A")
+        Certificado("L024010003", "A")
         Sql(Transito, "UPDATE DEFENSA_TRANSITO SET PDA = '2' WHERE NUME_LANVEVIK_TRA = 'L024010002'")
+        For Each numero In {"L024010001", "L024010003"}
+            Sql(Transito, "INSERT INTO DEFENSA_TRANSITO_ANIMAL (CODI_SEDE_SED, NUME_LANVEVIK_TRA, NSECUENCIAL, PDA) VALUES ('024', '" & numero & "', 1, '1')")
+            Sql(Transito, "INSERT INTO DEFENSA_TRANSITO_PRODUCTOS VALUES ('024', '" & numero & "', '101', 20, '1')")
+        Next
         Ui(Sub()
                AbrirLista()
                Elegir("L024010001")
@@ -194,7 +219,8 @@ Public Class CertificadosTests
                Elegir("L024010002")
                Formas.BaseLANVEVIK.ButtonEliminar.PerformClick()
            End Sub)
-        Assert.Equal("L024010002", Valor(Transito, "SELECT group_concat(NUME_LANVEVIK_TRA) FROM DEFENSA_TRANSITO"))
+        Assert.Equal("L024010002,L024010003", Valor(Transito, "SELECT group_concat(NUME_LANVEVIK_TRA) FROM (SELECT NUME_LANVEVIK_TRA FROM DEFENSA_TRANSITO ORDER BY 1)"))
+        Assert.Equal("L024010003|L024010003", Valor(Transito, "SELECT (SELECT group_concat(NUME_LANVEVIK_TRA) FROM DEFENSA_TRANSITO_ANIMAL) || '|' || (SELECT group_concat(NUME_LANVEVIK_TRA) FROM DEFENSA_TRANSITO_PRODUCTOS)"))
         Assert.Contains("No se puede eliminar el Registro porque ya esta registrado en el servidor de ELLADEX...", Mensajes)
     End Sub
 

@@ -29,7 +29,7 @@ Public Class ImpresionTests
         Dim etiqueta = Impreso(socat)
         Dim etiquetas = etiqueta.Split({"PRINT" & vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal(2, etiquetas.Length)
-        For Each linea In {"MA, L024010001", "BARCODE 128 1 1 50 20 748L024010001", "LANVEVIK: L024010001", "SEDE: LIMA CALLAO", "FECHA: 14/12/2026",
+        For Each linea In {"MA, L024010001", "BARCODE 128 1 1 50 20 748 L024010001", "LANVEVIK: L024010001", "SEDE: LIMA CALLAO", "FECHA: 14/12/2026",
                            "0 275 200 JUAN PEREZ QUISPE", "0 90 225 PROPIETARIO", "0 500 225 40123456", "0 275 290 CARLOS ROJAS DIAZ", "0 245 315 CAMIÓN",
                            "0 170 340 ABC-123", "0 555 340 XYZ-987", "0 240 365 D-555", "0 100 440 ANCON", "0 555 440 A-77", "0 200 465 BENEFICIO", "0 550 465 3",
                            "0 90 515 AREQUIPA", "0 475 515 AREQUIPA", "0 90 540 CAYMA", "0 150 565 CAMAL MUNICIPAL AREQUIPA - CAYMA S/N", "ID. ANIMAL",
@@ -58,10 +58,25 @@ Public Class ImpresionTests
            End Sub)
         Dim etiqueta = Impreso(socat)
         For Each linea In {"0 160 630 LECHE FRESCA", "0 520 630 20", "0 600 630 LT.", "0 160 655 QUESO FRESCO", "0 520 655 5", "0 600 655 KG.",
-                           "0 15 680 DPTO:", "0 90 680AREQUIPA", "0 475 680AREQUIPA", "0 90 705CAYMA", "BARCODE 128 1 1 50 20 745L024010002"}
+                           "0 15 680 DPTO:", "0 90 680 AREQUIPA", "0 475 680 AREQUIPA", "0 90 705 CAYMA", "BARCODE 128 1 1 50 20 745 L024010002"}
             Assert.Contains(linea, etiqueta)
         Next
         Assert.Equal("C|1", Valor(Transito, "SELECT FLAG_ESTA_TRA || '|' || COPIAS FROM DEFENSA_TRANSITO"))
+    End Sub
+
+    <Fact>
+    Public Sub La_copia_de_un_LANVEVIK_anulado_lo_deja_anulado()
+        Reiniciar()
+        Validado()
+        Certificado("L024010003", "P", "N", "4010")
+        Dim socat = Impresora()
+        Ui(Sub()
+               Entrar()
+               Formas.Login.ButtonLANVEVIK.PerformClick()
+               Imprimir("L024010003")
+           End Sub)
+        Assert.Contains("BARCODE 128 1 1 50 20 ", Impreso(socat))
+        Assert.Equal("N|1", Valor(Transito, "SELECT FLAG_ESTA_TRA || '|' || COPIAS FROM DEFENSA_TRANSITO"))
     End Sub
 
     ''' <summary>One bit a pixel, black set, leftmost first; the header rounds the width up to whole bytes.</summary>
