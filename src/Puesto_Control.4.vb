@@ -425,8 +425,8 @@ Partial Public Class Puesto_Control
     End Sub
 
     ''' <summary>
-    ''' Fills the form for a record: the next FICHA_ID of the sede, the sede, the date, the open
-    ''' state, and every list that limpiar empties.
+    ''' Fills the form for a record: the next FICHA_ID on the device, the sede, its checkpoint and
+    ''' specialist, the date, the open state, and every list that limpiar empties.
     ''' </summary>
     Public Sub cargarDatos()
         Try
@@ -437,7 +437,18 @@ Partial Public Class Puesto_Control
             adapter.SelectCommand = command
             TextBoxCodSede.Text = Login.ComboBoxSede.Text.Substring(0, 3)
             TextBoxSedeDesc.Text = Login.ComboBoxSede.Text.Substring(4).Trim
-            TextBoxNFicha.Text = (Val(consultar(coneccionPDA, "SELECT MAX(FICHA_ID) FROM PUESTO_CONTROL_SUP WHERE CODI_SEDE_SED = @p0", TextBoxCodSede.Text).Rows(0).Item(0).ToString) + 1).ToString
+            ' FICHA_ID is unique on the device: the list and the product lines are keyed by it alone.
+            TextBoxNFicha.Text = (Val(consultar(coneccionPDA, "SELECT MAX(FICHA_ID) FROM PUESTO_CONTROL_SUP").Rows(0).Item(0).ToString) + 1).ToString
+            ' The sede's active checkpoint (agent type 07) and its active specialist, as downloaded.
+            TextBoxPControl.Text = ""
+            TextBoxCodEspe.Text = ""
+            TextBoxDescEspe.Text = ""
+            For Each agente As DataRow In consultar(coneccionPDA, "SELECT AN.NOMB_AGEN_TAN, AP.CODIGO_EMPLEADO, MP.NOMB_CORT_PER FROM AGENTES_NOTIFICANTES AS AN LEFT JOIN AGENTES_NOTIFICANTES_PERSONAL AS AP ON AP.CODI_SEDE_SED = AN.CODI_SEDE_SED AND AP.TIPO_AGEN_NOT = AN.TIPO_AGEN_NOT AND AP.CODI_AGEN_TAN = AN.CODI_AGEN_TAN AND AP.ESTADO = @p2 " &
+                                                            "LEFT JOIN MAESTRO_PERSONAL AS MP ON MP.CODI_EMPL_PER = AP.CODIGO_EMPLEADO WHERE AN.CODI_SEDE_SED = @p0 AND AN.TIPO_AGEN_NOT = @p1 AND AN.FLAG_ESTA_AGE = @p2", TextBoxCodSede.Text, "07", "A").Rows
+                TextBoxPControl.Text = agente(0).ToString.Trim
+                TextBoxCodEspe.Text = agente(1).ToString.Trim
+                TextBoxDescEspe.Text = agente(2).ToString.Trim
+            Next
             DateTimePicker1.Value = Date.Now
             TextBoxEstado.Text = "ABIERTO"
             cargarTipoLANVEVIK(ComboBoxTipoLANVEVIK)
@@ -505,7 +516,7 @@ Partial Public Class Puesto_Control
             Next
 
             tablaProd.Clear()
-            For Each producto As DataRow In consultar(coneccionPDA, "SELECT OG.NOMB_CORT_PRO, OG.CODI_PROD_PRO, OG.UNID_MEDI_PRO, PR.CANTIDAD_PRODUCTO FROM PUESTO_CONTROL_SUP_PRODUCTOS AS PR, PRODUCTOS_ORIGEN_ANIMAL AS OG WHERE PR.FICHA_ID = @p0 AND PR.CODIGO_PRODUCTO = OG.CODI_PROD_PRO ORDER BY PR.SECUENCIAL", nficha).Rows
+            For Each producto As DataRow In consultar(coneccionPDA, "SELECT OG.NOMB_CORT_PRO, OG.CODI_PROD_PRO, OG.UNID_MEDI_PRO, PR.CANTIDAD_PRODUCTO FROM PUESTO_CONTROL_SUP_PRODUCTOS AS PR, PRODUCTOS_ORIGEN_ANIMAL AS OG WHERE PR.FICHA_ID = @p0 AND PR.CODIGO_SEDE = @p1 AND PR.CODIGO_PRODUCTO = OG.CODI_PROD_PRO ORDER BY PR.SECUENCIAL", nficha, TextBoxCodSede.Text).Rows
                 tablaProd.Rows.Add(producto(0).ToString & "                          -" & producto(1).ToString & "-" & producto(2).ToString, producto(2).ToString, producto(3).ToString)
             Next
 

@@ -56,6 +56,10 @@ Public Class TransitoGeneral
         End If
     End Sub
 
+    Private Sub TextBoxBuscar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxBuscar.TextChanged
+        cargar()
+    End Sub
+
     Sub cargar()
         Dim TS As New DataGridTableStyle
 
@@ -75,6 +79,12 @@ Public Class TransitoGeneral
             command.Connection = connection
             adapter.SelectCommand = command
             command.CommandText = "SELECT FICHA_ID,FICHA_ESTADO, FECHA_INICIO_EJECUCION  FROM PUESTO_CONTROL_SUP"
+            ' "Buscar Por": the records whose number or state starts with the text typed.
+            command.Parameters.Clear()
+            If ComboBoxTipoBuscar.SelectedIndex >= 0 AndAlso TextBoxBuscar.Text.Trim <> "" Then
+                command.CommandText &= If(ComboBoxTipoBuscar.SelectedIndex = 0, " WHERE CAST(FICHA_ID AS NVARCHAR(10)) LIKE @buscar", " WHERE FICHA_ESTADO LIKE @buscar")
+                command.Parameters.AddWithValue("@buscar", TextBoxBuscar.Text.Trim & "%")
+            End If
             adapter.SelectCommand = command
             ' Dropping the old tables makes Fill create a fresh Tables(0) instead of adding rows
             ' to the previous result.

@@ -161,6 +161,83 @@ Public Class PuestoControlTests
     End Sub
 
     <Fact>
+    Public Sub El_numero_sigue_a_todas_las_inspecciones_del_dispositivo_y_no_toca_los_productos_de_otra_sede()
+        Reiniciar()
+        Validado()
+        Certificado("L024010007", "P")
+        Sql(Transito, "INSERT INTO PUESTO_CONTROL_SUP (FICHA_ID, CODI_SEDE_SED, FICHA_ESTADO, FECHA_INICIO_EJECUCION) VALUES (1, '011', 'ABIERTO', '2026-12-14 00:00:00')")
+        Sql(Transito, "INSERT INTO PUESTO_CONTROL_SUP_PRODUCTOS VALUES ('011', '', 101, 9, '1', 1, 1)")
+        Ui(Sub()
+               AbrirNuevo()
+               With Formas.Puesto_Control
+                   Assert.Equal("2", .TextBoxNFicha.Text)
+                   ' Nothing downloaded for the sede: no checkpoint and no specialist.
+                   Assert.Equal("", .TextBoxPControl.Text & .TextBoxCodEspe.Text)
+                   .TabControl1.SelectedTab = .TabPage2
+                   .TextBoxLANVEVIK.Text = "L024010007"
+                   .ButtonBuscarLANVEVIK.PerformClick()
+                   .ComboBoxConclu.SelectedIndex = 0
+                   .MenuItem1.PerformClick()
+               End With
+           End Sub)
+        Assert.Equal({"1|011", "2|024"}, Sql(Transito, "SELECT FICHA_ID || '|' || CODI_SEDE_SED FROM PUESTO_CONTROL_SUP ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.Equal("011|101|9", Valor(Transito, "SELECT group_concat(CODIGO_SEDE || '|' || CODIGO_PRODUCTO || '|' || CANTIDAD_PRODUCTO) FROM PUESTO_CONTROL_SUP_PRODUCTOS WHERE FICHA_ID = 1"))
+    End Sub
+
+    <Fact>
+    Public Sub El_puesto_y_el_especialista_son_los_activos_de_la_sede_descargados()
+        Reiniciar()
+        Validado()
+        Sql(Transito, "INSERT INTO AGENTES_NOTIFICANTES VALUES ('AG001', '024', '07', 'A', 'PUESTO DE CONTROL ANCON', '15', '01', '01'), ('AG003', '024', '07', 'I', 'PUESTO CERRADO', '15', '01', '01'), " &
+            "('AG004', '024', '05', 'A', 'OFICINA LIMA', '15', '01', '01'), ('AG002', '011', '07', 'A', 'PUESTO DE CONTROL AREQUIPA', '04', '01', '01')")
+        Sql(Transito, "INSERT INTO AGENTES_NOTIFICANTES_PERSONAL VALUES ('024', '07', 'AG001', 1, '4499', 'I'), ('024', '07', 'AG001', 2, '4510', 'A'), ('011', '07', 'AG002', 1, '4500', 'A')")
+        Sql(Transito, "INSERT INTO MAESTRO_PERSONAL VALUES ('4499', 'TORRES', 'LUNA', 'MARIO', 'MARIO TORRES LUNA'), ('4510', 'SALAS', 'VEGA', 'LUIS', 'LUIS SALAS'), ('4500', 'QUISPE', 'MAMANI', 'ROSA', 'ROSA QUISPE')")
+        Ui(Sub()
+               AbrirNuevo()
+               With Formas.Puesto_Control
+                   Assert.Equal("PUESTO DE CONTROL ANCON|4510|LUIS SALAS", .TextBoxPControl.Text & "|" & .TextBoxCodEspe.Text & "|" & .TextBoxDescEspe.Text)
+               End With
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Buscar_por_estado_lista_los_que_empiezan_con_el_texto_y_Editar_abre_el_elegido()
+        Reiniciar()
+        Validado()
+        Sql(Transito, "INSERT INTO PUESTO_CONTROL_SUP (FICHA_ID, CODI_SEDE_SED, FICHA_ESTADO, FECHA_INICIO_EJECUCION, OBSERVACION) VALUES " &
+            "(1, '024', 'ABIERTO', '2026-12-14 00:00:00', 'UNO'), (2, '024', 'CERRADO', '2026-12-14 00:00:00', 'DOS'), (3, '024', 'ANULADO', '2026-12-14 00:00:00', 'TRES')")
+        Ui(Sub()
+               Entrar()
+               Formas.Login.ButtonPuestoControl.PerformClick()
+               With Formas.TransitoGeneral
+                   .ComboBoxTipoBuscar.SelectedIndex = 1
+                   .TextBoxBuscar.Text = "A"
+                   Assert.Equal({"1", "3"}, .tablaPCI.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+                   .TextBoxBuscar.Text = "X"
+                   Assert.Equal(0, .tablaPCI.Rows.Count)
+                   .TextBoxBuscar.Text = "an"
+                   .DataGrid1.CurrentRowIndex = 0
+                   .Button1.PerformClick()
+               End With
+               Assert.Equal("TRES", Formas.Puesto_Control.TextBoxObserv.Text)
+           End Sub)
+        Assert.Equal({"No hay"}, Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub Con_la_lista_vacia_Editar_pide_un_registro()
+        Reiniciar()
+        Validado()
+        Ui(Sub()
+               Entrar()
+               Formas.Login.ButtonPuestoControl.PerformClick()
+               Formas.TransitoGeneral.Button1.PerformClick()
+               Assert.False(Formas.Puesto_Control.Visible)
+           End Sub)
+        Assert.Equal({"No hay", "Selecciones un Registro"}, Mensajes)
+    End Sub
+
+    <Fact>
     Public Sub Grabar_con_listas_vacias_muestra_todos_los_mensajes_y_no_graba()
         Reiniciar()
         Validado()
