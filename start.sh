@@ -1,14 +1,16 @@
 #!/usr/bin/env bash
 # Starts LANVEVIK as on the device, with its stand-ins from stubs/: the coredll device-ID
-# stand-in, the central-server replacement on 127.0.0.1 and the serial label printer (COM2,
-# captured to impresora.txt). The program runs in run/ (or $LANVEVIK_RUN), below which its device
-# paths resolve; a missing database is made from its script in src/Datos. It opens under the
-# current display, or Xvfb when there is none.
+# stand-in, the central-server replacement on 127.0.0.1, the serial label printer (COM2,
+# captured to impresora.txt) and the updater stand-in beside LANVEVIK.exe. The program runs in
+# run/ (or $LANVEVIK_RUN), below which its device paths resolve; a missing database is made from
+# its script in src/Datos. It opens under the current display, or Xvfb when there is none.
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build src/LANVEVIK.vbproj -v q -nologo
 dotnet build stubs/server/Servidor.vbproj -v q -nologo
+dotnet build stubs/Actualizador/Actualizador.vbproj -v q -nologo
 bin="$PWD/src/bin/Debug/net48"
+cp stubs/Actualizador/bin/Debug/net48/Actualizador.exe "$bin/"
 gcc -shared -fPIC -O2 -o "$bin/libcoredll.so" stubs/coredll/coredll.c
 gcc -shared -fPIC -O2 -o "$bin/libptyshim.so" stubs/printer/ptyshim.c -ldl
 run="${LANVEVIK_RUN:-$PWD/run}"

@@ -5,7 +5,9 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build stubs/server/Servidor.vbproj -v q -nologo -clp:ErrorsOnly
 dotnet build tests/Tests.vbproj -v q -nologo -clp:ErrorsOnly
+dotnet build stubs/Actualizador/Actualizador.vbproj -v q -nologo -clp:ErrorsOnly
 bin=tests/bin/Debug/net48
+cp stubs/Actualizador/bin/Debug/net48/Actualizador.exe "$bin/"
 gcc -shared -fPIC -O2 -o "$bin/libcoredll.so" stubs/coredll/coredll.c
 gcc -shared -fPIC -O2 -o "$bin/libptyshim.so" stubs/printer/ptyshim.c -ldl
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"

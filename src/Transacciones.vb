@@ -1727,7 +1727,7 @@ Public Class Transacciones
 
     Public Function DLLPath(Optional ByVal backSlash As Boolean = False) As String
         ' Función que devuelve el directorio de la DLL, donde está almacenada. Con o sin backSlash final. (Por defecto no)
-        Dim ArchivoEnDll As String = Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase.ToString()
+        Dim ArchivoEnDll As String = New Uri(Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase.ToString()).LocalPath
         Dim PathEnDLL As String = System.IO.Path.GetDirectoryName(ArchivoEnDll)
         If backSlash Then
             PathEnDLL = PathEnDLL & "\"

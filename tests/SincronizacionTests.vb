@@ -58,6 +58,33 @@ Public Class SincronizacionTests
     End Sub
 
     <Fact>
+    Public Sub Con_una_version_mas_nueva_en_el_servidor_inicia_el_Actualizador_y_cierra_el_programa()
+        Reiniciar()
+        Dim registro = Path.Combine(Carpeta, "actualizador.log")
+        File.Delete(registro)
+        Dim servidor = Entorno.Servidor(Sub() File.WriteAllText(Path.Combine(DatosServidor, "version.txt"), "2.0|LANVEVIK"))
+        ' Under Mono, CloseMainWindow on the program's own process sends it SIGTERM; caught here,
+        ' it shows that the program asked to close instead of ending the test run.
+        Using cierre As New Mono.Unix.UnixSignal(Mono.Unix.Native.Signum.SIGTERM)
+            Try
+                Ui(Sub()
+                       Conectar()
+                       Assert.False(Formas.Transacciones.Visible)
+                       Assert.True(Formas.Login.Visible)
+                   End Sub)
+            Finally
+                Detener(servidor)
+            End Try
+            Assert.True(cierre.IsSet)
+        End Using
+        Dim limite = Date.Now.AddSeconds(15)
+        While Not (File.Exists(registro) AndAlso File.ReadAllText(registro) <> "") AndAlso Date.Now < limite
+            Threading.Thread.Sleep(100)
+        End While
+        Assert.Equal({"Actualizador iniciado: LANVEVIK"}, File.ReadAllLines(registro))
+    End Sub
+
+    <Fact>
     Public Sub Una_segunda_descarga_actualiza_lo_conocido_y_la_reserva_conserva_la_secuencia_mayor()
         Reiniciar()
         Sql(Transito, "UPDATE T_RESERVA_CODIGO SET T_RESERVA_CODIGO = 'L024010090'")
