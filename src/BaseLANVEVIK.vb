@@ -127,8 +127,7 @@ Partial Public Class BaseLANVEVIK
         ButtonAnular.Enabled = False
         ButtonOrigenProd.Enabled = False
         ButtonIdentificacion.Enabled = False
-        ' From here on, failures are swallowed by the empty Catch, and the grid keeps whatever
-        ' rows were already added.
+        ' From here on, a failure is shown, and the grid keeps whatever rows were already added.
         Try
             tablaLANVEVIK.Clear()
 
@@ -177,7 +176,7 @@ Partial Public Class BaseLANVEVIK
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.ToString)
         End Try
 
     End Sub
@@ -421,15 +420,13 @@ Partial Public Class BaseLANVEVIK
                 dtset.Tables.Clear()
                 adapter.Fill(dtset)
 
-                ' The closing update after this block runs for an original whether or not
-                ' printing succeeded. This Catch only reports the error, so the record is still
-                ' set to 'C' after a failed print.
+                ' The closing update after this block runs only once the label was sent. This
+                ' Catch reports the error and leaves the record as it was.
                 Try
 
                     Dim sb As New StringBuilder()
                     ' All eight images are read from the IMG folder beside the assembly. A
-                    ' missing file throws before the port is opened, and the record is still
-                    ' closed afterwards.
+                    ' missing file throws before the port is opened.
                     Dim bmp As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E1.bmp", IO.FileMode.Open, IO.FileAccess.Read))
                     Dim bmp1 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E2.bmp", IO.FileMode.Open, IO.FileAccess.Read))
                     Dim bmp2 As Bitmap = New Bitmap(New IO.FileStream(DLLPath(True) & "IMG\E3.bmp", IO.FileMode.Open, IO.FileAccess.Read))
@@ -851,6 +848,7 @@ Partial Public Class BaseLANVEVIK
                     Catch ex1 As Exception
                         MessageBox.Show(ex1.ToString)
                     End Try
+                    Exit Sub
 
                 End Try
 
@@ -1022,7 +1020,7 @@ Partial Public Class BaseLANVEVIK
                 End If
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.ToString)
             End Try
         Else
             MessageBox.Show("Seleccione Tipo de Busqueda")

@@ -299,46 +299,51 @@ Public Class EditarProductor
                 ' The connection is opened before Prepare, and values are assigned only after it.
                 ' Parameter order must match the column list in the insert.
                 connection.Open()
-                comando2.Prepare()
+                Try
+                    comando2.Prepare()
 
-                ' Tables(0) here is the sede row from the TDISTRITOS query at the start of this
-                ' method, because every query clears and refills the same dtset. That query runs
-                ' only when all three combos have a selection. If it finds no row, Rows(0) throws.
-                comando2.Parameters.Item("@Param1").Value = dtset.Tables(0).Rows(0).Item(0).ToString.Trim
-                comando2.Parameters.Item("@Param2").Value = TextBoxCodigo.Text.ToUpper
-                If RadioButtonPn.Checked Then
-                    ' "N" marks a natural person. Company fields get empty strings instead of
-                    ' nulls.
-                    comando2.Parameters.Item("@Param3").Value = "N"
-                    comando2.Parameters.Item("@Param4").Value = TextBoxApaterno.Text.ToUpper
-                    comando2.Parameters.Item("@Param5").Value = TextBoxAmaterno.Text.ToUpper
-                    comando2.Parameters.Item("@Param6").Value = TextBoxNombres.Text.ToUpper
-                    comando2.Parameters.Item("@Param7").Value = TextBoxDni.Text
-                    comando2.Parameters.Item("@Param8").Value = ""
-                    comando2.Parameters.Item("@Param9").Value = ""
-                Else
-                    ' "J" marks a legal person. The representative's names go into the same
-                    ' surname and name columns a natural person uses, and the DNI is left empty.
-                    comando2.Parameters.Item("@Param3").Value = "J"
-                    comando2.Parameters.Item("@Param4").Value = TextBoxAprl.Text.ToUpper
-                    comando2.Parameters.Item("@Param5").Value = TextBoxAmrl.Text.ToUpper
-                    comando2.Parameters.Item("@Param6").Value = TextBoxNnrl.Text.ToUpper
-                    comando2.Parameters.Item("@Param7").Value = ""
-                    comando2.Parameters.Item("@Param8").Value = TextBoxRsocial.Text.ToUpper
-                    comando2.Parameters.Item("@Param9").Value = TextBoxRuc.Text
+                    ' Tables(0) here is the sede row from the TDISTRITOS query at the start of this
+                    ' method, because every query clears and refills the same dtset. That query runs
+                    ' only when all three combos have a selection. If it finds no row, Rows(0) throws.
+                    comando2.Parameters.Item("@Param1").Value = dtset.Tables(0).Rows(0).Item(0).ToString.Trim
+                    comando2.Parameters.Item("@Param2").Value = TextBoxCodigo.Text.ToUpper
+                    If RadioButtonPn.Checked Then
+                        ' "N" marks a natural person. Company fields get empty strings instead of
+                        ' nulls.
+                        comando2.Parameters.Item("@Param3").Value = "N"
+                        comando2.Parameters.Item("@Param4").Value = TextBoxApaterno.Text.ToUpper
+                        comando2.Parameters.Item("@Param5").Value = TextBoxAmaterno.Text.ToUpper
+                        comando2.Parameters.Item("@Param6").Value = TextBoxNombres.Text.ToUpper
+                        comando2.Parameters.Item("@Param7").Value = TextBoxDni.Text
+                        comando2.Parameters.Item("@Param8").Value = ""
+                        comando2.Parameters.Item("@Param9").Value = ""
+                    Else
+                        ' "J" marks a legal person. The representative's names go into the same
+                        ' surname and name columns a natural person uses, and the DNI is left empty.
+                        comando2.Parameters.Item("@Param3").Value = "J"
+                        comando2.Parameters.Item("@Param4").Value = TextBoxAprl.Text.ToUpper
+                        comando2.Parameters.Item("@Param5").Value = TextBoxAmrl.Text.ToUpper
+                        comando2.Parameters.Item("@Param6").Value = TextBoxNnrl.Text.ToUpper
+                        comando2.Parameters.Item("@Param7").Value = ""
+                        comando2.Parameters.Item("@Param8").Value = TextBoxRsocial.Text.ToUpper
+                        comando2.Parameters.Item("@Param9").Value = TextBoxRuc.Text
 
-                End If
+                    End If
 
-                comando2.Parameters.Item("@Param10").Value = TextBoxDomicilio.Text.ToUpper
-                comando2.Parameters.Item("@Param11").Value = TextBoxTelefono.Text
-                comando2.Parameters.Item("@Param12").Value = TextBoxCorreo.Text.ToUpper
-                comando2.Parameters.Item("@Param13").Value = ""
-                comando2.Parameters.Item("@Param14").Value = depV(ComboBoxDepartamento.SelectedIndex)
-                comando2.Parameters.Item("@Param15").Value = proV(ComboBoxProvincia.SelectedIndex)
-                comando2.Parameters.Item("@Param16").Value = disV(ComboBoxDistrito.SelectedIndex)
-                ' Param17 is always 1 for rows inserted from this form.
-                comando2.Parameters.Item("@Param17").Value = 1
-                comando2.ExecuteNonQuery()
+                    comando2.Parameters.Item("@Param10").Value = TextBoxDomicilio.Text.ToUpper
+                    comando2.Parameters.Item("@Param11").Value = TextBoxTelefono.Text
+                    comando2.Parameters.Item("@Param12").Value = TextBoxCorreo.Text.ToUpper
+                    comando2.Parameters.Item("@Param13").Value = ""
+                    comando2.Parameters.Item("@Param14").Value = depV(ComboBoxDepartamento.SelectedIndex)
+                    comando2.Parameters.Item("@Param15").Value = proV(ComboBoxProvincia.SelectedIndex)
+                    comando2.Parameters.Item("@Param16").Value = disV(ComboBoxDistrito.SelectedIndex)
+                    ' Param17 is always 1 for rows inserted from this form.
+                    comando2.Parameters.Item("@Param17").Value = 1
+                    comando2.ExecuteNonQuery()
+                Finally
+                    ' Closed also when the insert fails, so the next save can open it again.
+                    connection.Close()
+                End Try
             End If
             comando2.Dispose()
             connection.Close()

@@ -43,25 +43,25 @@ Public Class Insertar_Responsable
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+        Dim conexion As New System.Data.SqlServerCe.SqlCeConnection
         Try
             Dim mensaje As String = ""
-            ' Every missing field is gathered into one message. Only an empty field is caught;
-            ' spaces alone pass the check.
+            ' Every missing field is gathered into one message. A field of spaces alone counts as
+            ' empty, since the insert stores it trimmed.
             If ComboBoxTipoResp.Text.Length = 0 Then
                 mensaje = mensaje & "* Seleccione un Tipo de Responsable" & Chr(13) & Chr(10)
 
             End If
-            If TextBoxRazonSocial.Text.Length = 0 Then
+            If TextBoxRazonSocial.Text.Trim.Length = 0 Then
                 mensaje = mensaje & "Ingrese el Nombre de Responsable o la Razón Social" & Chr(13) & Chr(10)
             End If
             If ComboBoxTipoDocu.Text.Length = 0 Then
                 mensaje = mensaje & "Seleccione Tipo de Documento" & Chr(13) & Chr(10)
             End If
-            If TextBoxNumDocu.Text.Length = 0 Then
+            If TextBoxNumDocu.Text.Trim.Length = 0 Then
                 mensaje = mensaje & "Ingrese el Numero de Documento" & Chr(13) & Chr(10)
             End If
             If mensaje.Length = 0 Then
-                Dim conexion As New System.Data.SqlServerCe.SqlCeConnection
                 Dim dataSet As New DataSet
 
                 conexion.ConnectionString = PDAconeccion2
@@ -121,6 +121,7 @@ Public Class Insertar_Responsable
         Catch ex As Exception
 
             ' On any failure the form stays open with what was typed.
+            conexion.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub

@@ -30,6 +30,7 @@ Public Class Insertar_Transportista
 
     End Sub
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+        Dim connection As New SqlCeConnection()
         Try
 
             ' The code is read before validation, but the counter row is only added after the
@@ -37,28 +38,26 @@ Public Class Insertar_Transportista
             calcularTRANSPORTISTA()
 
             Dim s As String = ""
-            ' Checks the raw length, so text made only of spaces passes here and is stored as an
-            ' empty string after Trim. Plate 2 is optional.
-            If TextBoxDNITran.Text.Length = 0 Then
+            ' Checks the trimmed length, as the fields are stored trimmed. Plate 2 is optional.
+            If TextBoxDNITran.Text.Trim.Length = 0 Then
                 s += ("* Ingrese el Nro DNI" & vbCrLf)
             End If
-            If TextBoxApePat.Text.Length = 0 Then
+            If TextBoxApePat.Text.Trim.Length = 0 Then
                 s += ("* Ingrese el Apellido Paterno" & vbCrLf)
             End If
-            If TextBoxApeMat.Text.Length = 0 Then
+            If TextBoxApeMat.Text.Trim.Length = 0 Then
                 s += ("* Ingrese el Apellido Materno" & vbCrLf)
             End If
-            If TextBoxNombres.Text.Length = 0 Then
+            If TextBoxNombres.Text.Trim.Length = 0 Then
                 s += ("Ingrese los  Nombres" & vbCrLf)
             End If
-            If TextBoxBrevTra.Text.Length = 0 Then
+            If TextBoxBrevTra.Text.Trim.Length = 0 Then
                 s += ("Ingrese el Nro Brevete" & vbCrLf)
             End If
-            If TextBoxNumPlac.Text.Length = 0 Then
+            If TextBoxNumPlac.Text.Trim.Length = 0 Then
                 s += ("Ingrese el Numero de Placa" & vbCrLf)
             End If
             If (s.Length = 0) Then
-                Dim connection As New SqlCeConnection()
                 Dim ds As New System.Data.DataSet
                 connection.ConnectionString = PDAconeccion2
                 Dim command As SqlCeCommand = connection.CreateCommand
@@ -131,6 +130,7 @@ Public Class Insertar_Transportista
         Catch ex As Exception
             ' Any error from reading the counter, opening the database or inserting ends up here,
             ' and the form stays open with its data.
+            connection.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub
@@ -163,8 +163,8 @@ Public Class Insertar_Transportista
     End Sub
     Sub insertar_contador()
         'InsertarContador
+        Dim connection As New SqlCeConnection()
         Try
-            Dim connection As New SqlCeConnection()
             Dim ds As New System.Data.DataSet
             connection.ConnectionString = PDAconeccion2
             Dim command As SqlCeCommand = connection.CreateCommand
@@ -178,6 +178,7 @@ Public Class Insertar_Transportista
             command.ExecuteNonQuery()
             connection.Close()
         Catch ex As Exception
+            connection.Close()
             MessageBox.Show(ex.ToString)
         End Try
     End Sub

@@ -79,9 +79,9 @@ Public Class LANVEVIK_Pago
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
-        ' Existing rows are deleted first so the inserts that follow replace the earlier set. Any
-        ' failure in eliminar is swallowed, and grabar still runs.
-        eliminar()
+        ' Existing rows are deleted first so the inserts that follow replace the earlier set. If
+        ' eliminar fails, nothing is saved and the form stays open with its rows.
+        If Not eliminar() Then Exit Sub
         grabar()                                                'Envio el método para grabar en la BD
         BaseLANVEVIK.Show()                                         'Regreso a la base del LANVEVIK
         Me.Hide()                                               'Escondo este formulario
@@ -104,7 +104,7 @@ Public Class LANVEVIK_Pago
         limpiar()
     End Sub
 
-    Sub eliminar()
+    Function eliminar() As Boolean
 
         Try
 
@@ -118,20 +118,24 @@ Public Class LANVEVIK_Pago
             connection.Open()
             command.ExecuteNonQuery()
             connection.Close()
+            Return True
 
         Catch ex As Exception
+            connection.Close()
+            MessageBox.Show(ex.ToString)
+            Return False
         End Try
 
-    End Sub
+    End Function
 
     Sub grabar()
         'grabando en la BD
 
+        Dim localconnection As SqlCeConnection
         Try
 
             'BD de CE usando vb.net
             Dim localcmd As SqlCeCommand
-            Dim localconnection As SqlCeConnection
             Dim localDs As DataSet
             localconnection = New SqlCeConnection
             localDs = New DataSet
@@ -194,6 +198,7 @@ Public Class LANVEVIK_Pago
             localconnection.Close()
 
         Catch ex As Exception
+            localconnection.Close()
             MessageBox.Show(ex.ToString)
         End Try
 

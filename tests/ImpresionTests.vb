@@ -79,6 +79,22 @@ Public Class ImpresionTests
         Assert.Equal("N|1", Valor(Transito, "SELECT FLAG_ESTA_TRA || '|' || COPIAS FROM DEFENSA_TRANSITO"))
     End Sub
 
+    <Fact>
+    Public Sub Sin_impresora_el_original_muestra_el_error_y_el_LANVEVIK_sigue_abierto()
+        Reiniciar()
+        Validado()
+        Certificado("L024010004", "P", pais:="4010")
+        File.Delete(Path.Combine(Carpeta, "COM2"))
+        Ui(Sub()
+               Entrar()
+               Formas.Login.ButtonLANVEVIK.PerformClick()
+               Imprimir("L024010004")
+               Assert.Equal("ABIERTO", Formas.BaseLANVEVIK.tablaLANVEVIK.Rows(0)(1))
+           End Sub)
+        Assert.Contains("SerialPort", Mensajes(1))
+        Assert.Equal("A|0", Valor(Transito, "SELECT FLAG_ESTA_TRA || '|' || COPIAS FROM DEFENSA_TRANSITO"))
+    End Sub
+
     ''' <summary>One bit a pixel, black set, leftmost first; the header rounds the width up to whole bytes.</summary>
     <Fact>
     Public Sub GetImagePixelsAsHex_codifica_los_pixeles_negros_por_filas()
