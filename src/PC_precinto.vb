@@ -43,21 +43,24 @@ Public Class PC_precinto
         Try
             connection.ConnectionString = coneccionPDA
             command.Connection = connection
-            ' Matches on the document number only, so rows for every office code are removed.
-            command.CommandText = "DELETE FROM DEFENSA_PRECINTO WHERE NUME_LANVEVIK_TRA=@Lanvevik"
+            ' Matches the document number and the office, as the load and the insert do.
+            command.CommandText = "DELETE FROM DEFENSA_PRECINTO WHERE NUME_LANVEVIK_TRA=@Lanvevik AND CODI_SEDE_SED = @Sede"
             ' The shared command may still hold @Sede and @Lanvevik from cargarDelLANVEVIK.
             command.Parameters.Clear()
             command.Parameters.Add(New SqlCeParameter("@Lanvevik", SqlDbType.NVarChar)).Value = Puesto_Control.TextBoxLANVEVIK.Text.Trim
+            command.Parameters.Add(New SqlCeParameter("@Sede", SqlDbType.NVarChar)).Value = Login.ComboBoxSede.Text.Substring(0, 3)
             connection.Open()
             command.ExecuteNonQuery()
             connection.Close()
         Catch ex As Exception
-
+            ' The caller shows the error, and grabar does not run after a failed delete.
+            connection.Close()
+            Throw
         End Try
     End Sub
     Public Sub grabar()
+        Dim cn As New SqlCeConnection
         Try
-            Dim cn As New SqlCeConnection
             Dim ds As New DataSet
             cn.ConnectionString = coneccionPDA
             Dim cmm2 As SqlCeCommand = cn.CreateCommand
@@ -76,8 +79,7 @@ Public Class PC_precinto
             Dim i As Integer
             cn.Open()
 
-            ' Any failing row ends the loop silently through the empty Catch, and rows already
-            ' inserted stay.
+            ' A failing row ends the loop and goes to the caller, and rows already inserted stay.
             For i = 0 To tablaPrecinto.Rows.Count - 1
                 cmm2.Prepare()
                 ' The office code is the first three characters of the selected office, and
@@ -92,7 +94,8 @@ Public Class PC_precinto
 
             cn.Close()
         Catch ex As Exception
-
+            cn.Close()
+            Throw
         End Try
 
     End Sub

@@ -269,8 +269,8 @@ Partial Public Class Puesto_Control
                 End If
 
                 ' Product lines are stored only when TipoLANVEVIK index 1 is selected. The old lines
-                ' for this FICHA_ID are deleted before the current list is inserted, so edits and
-                ' removals in the list carry over and no line is duplicated.
+                ' for this FICHA_ID and sede are deleted before the current list is inserted, so
+                ' edits and removals in the list carry over and no line is duplicated.
                 If ComboBoxTipoLANVEVIK.SelectedIndex = 1 Then
                     eliminarProductos()
                     agregarProductos()
@@ -348,15 +348,16 @@ Partial Public Class Puesto_Control
     End Sub
 
     ''' <summary>
-    ''' Removes every product line for the current FICHA_ID, whatever its sede. This must run before
+    ''' Removes every product line for the current FICHA_ID of this sede. This must run before
     ''' agregarProductos, or the saved lines would be added twice.
     ''' </summary>
     Public Sub eliminarProductos()
         Try
-            command.CommandText = "DELETE FROM PUESTO_CONTROL_SUP_PRODUCTOS WHERE FICHA_ID = @FichaId"
+            command.CommandText = "DELETE FROM PUESTO_CONTROL_SUP_PRODUCTOS WHERE FICHA_ID = @FichaId AND CODIGO_SEDE = @Sede"
             command.Parameters.Clear()
             command.Parameters.Add(New SqlCeParameter("@FichaId", SqlDbType.Int))
             command.Parameters("@FichaId").Value = TextBoxNFicha.Text
+            command.Parameters.AddWithValue("@Sede", TextBoxCodSede.Text)
             connection.Open()
             command.ExecuteNonQuery()
             command.Parameters.Clear()
@@ -382,10 +383,9 @@ Partial Public Class Puesto_Control
             If ButtonAgregarProd.Text = "Guardar" Then
                 ButtonEliminarProd.Enabled = True
                 ButtonEditarProd.Enabled = True
-                ' In edit mode column 0 keeps only the first two parts. In add mode it keeps the
-                ' full text. agregarProductos reads only the second part, so both give the same
-                ' product code.
-                tablaProd.Rows(nRow).Item(0) = cPro(0) + "-" + cPro(1)
+                ' Column 0 keeps the full text in both modes, so a later Edit finds the item again
+                ' by its last five characters. agregarProductos reads only the second part.
+                tablaProd.Rows(nRow).Item(0) = ComboBoxProd.Text
                 tablaProd.Rows(nRow).Item(1) = cPro(2)
                 tablaProd.Rows(nRow).Item(2) = TextBoxCanPro.Text
                 ButtonAgregarProd.Text = "Agregar"
@@ -410,26 +410,30 @@ Partial Public Class Puesto_Control
     ''' Saving it then writes back to the same row.
     ''' </summary>
     Private Sub ButtonEditarProd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEditarProd.Click
-        Dim x As String
-        x = tablaProd.Rows(DataGrid1.CurrentRowIndex).Item(0).ToString
+        Try
+            Dim x As String
+            x = tablaProd.Rows(DataGrid1.CurrentRowIndex).Item(0).ToString
 
-        TextBoxCanPro.Text = tablaProd.Rows(DataGrid1.CurrentRowIndex).Item(2).ToString
+            TextBoxCanPro.Text = tablaProd.Rows(DataGrid1.CurrentRowIndex).Item(2).ToString
 
-        For i = 0 To ComboBoxProd.Items.Count - 1
-            ' Combo items are matched by the last five characters of column 0, and the first match
-            ' wins. If column 0 is shorter than five characters, Substring throws.
-            If ComboBoxProd.Items(i).ToString.EndsWith(x.Substring(x.Length - 5, 5)) Then
-                ComboBoxProd.SelectedIndex = i
-                ' Setting the loop variable past the end stops the search after the first match.
-                i = ComboBoxProd.Items.Count
-            End If
-        Next
-        ' nRow is the row that "Guardar" will overwrite. Edit and delete stay disabled until it is
-        ' saved, so nRow cannot move or point at a removed row in the meantime.
-        nRow = DataGrid1.CurrentRowIndex
-        ButtonAgregarProd.Text = "Guardar"
-        ButtonEliminarProd.Enabled = False
-        ButtonEditarProd.Enabled = False
+            For i = 0 To ComboBoxProd.Items.Count - 1
+                ' Combo items are matched by the last five characters of column 0, and the first match
+                ' wins. If column 0 is shorter than five characters, Substring throws.
+                If ComboBoxProd.Items(i).ToString.EndsWith(x.Substring(x.Length - 5, 5)) Then
+                    ComboBoxProd.SelectedIndex = i
+                    ' Setting the loop variable past the end stops the search after the first match.
+                    i = ComboBoxProd.Items.Count
+                End If
+            Next
+            ' nRow is the row that "Guardar" will overwrite. Edit and delete stay disabled until it is
+            ' saved, so nRow cannot move or point at a removed row in the meantime.
+            nRow = DataGrid1.CurrentRowIndex
+            ButtonAgregarProd.Text = "Guardar"
+            ButtonEliminarProd.Enabled = False
+            ButtonEditarProd.Enabled = False
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString)
+        End Try
     End Sub
     ''' <summary>
     ''' Changes only the in-memory list. The database lines change on the next save, through

@@ -79,15 +79,14 @@ Partial Public Class Puesto_Control
             If dtset.Tables(0).Rows.Count > 0 Then
 
                 LabelLANVEVIKResultado.Text = "Ok"
-                ' A NULL column cannot be assigned to Text; the exception goes to the Catch, and
-                ' the fields after it are left unfilled.
-                TextBoxCFumiga.Text = dtset.Tables(0).Rows(0).Item(8)
-                TextBoxTransportista.Text = dtset.Tables(0).Rows(0).Item(10)
-                TextBoxTransDNI.Text = dtset.Tables(0).Rows(0).Item(11)
-                TextBoxNumLicencia.Text = dtset.Tables(0).Rows(0).Item(12)
-                TextBoxPlaca1.Text = dtset.Tables(0).Rows(0).Item(13)
-                TextBoxPlaca2.Text = dtset.Tables(0).Rows(0).Item(14)
-                TextBoxProductor.Text = dtset.Tables(0).Rows(0).Item(7)
+                ' A NULL column reads as an empty text.
+                TextBoxCFumiga.Text = dtset.Tables(0).Rows(0).Item(8).ToString
+                TextBoxTransportista.Text = dtset.Tables(0).Rows(0).Item(10).ToString
+                TextBoxTransDNI.Text = dtset.Tables(0).Rows(0).Item(11).ToString
+                TextBoxNumLicencia.Text = dtset.Tables(0).Rows(0).Item(12).ToString
+                TextBoxPlaca1.Text = dtset.Tables(0).Rows(0).Item(13).ToString
+                TextBoxPlaca2.Text = dtset.Tables(0).Rows(0).Item(14).ToString
+                TextBoxProductor.Text = dtset.Tables(0).Rows(0).Item(7).ToString
                 ' These loops only find a code if the combo Items were filled beforehand; limpiar
                 ' clears Items, so the lists must be reloaded before the next search.
                 For i = 0 To ComboBoxDptoDestino.Items.Count - 1
@@ -181,7 +180,8 @@ Partial Public Class Puesto_Control
                 End If
 
                 ' Index 0 of the certificate type is handled as an animal certificate; any other
-                ' index loads products.
+                ' index loads products. The type is the certificate's own.
+                ComboBoxTipoLANVEVIK.SelectedIndex = If(dtset.Tables(0).Rows(0).Item(16).ToString.Trim = "A", 0, 1)
                 If ComboBoxTipoLANVEVIK.SelectedIndex = 0 Then
                     command.CommandText = "SELECT BOVI_HEMB_TRA, BOVI_MACH_TRA, EQUI_HEMB_TRA, EQUI_MACH_TRA, OVIN_HEMB_TRA, OVIN_MACH_TRA, CAPR_HEMB_TRA, CAPR_MACH_TRA, PORC_HEMB_TRA, PORC_MACH_TRA, CAME_HEMB_TRA, CAME_MACH_TRA, AVES_TOTA_TRA FROM DEFENSA_TRANSITO " & _
                     "WHERE NUME_LANVEVIK_TRA = '" & TextBoxLANVEVIK.Text.Replace("'", "''") & "'"
@@ -191,19 +191,19 @@ Partial Public Class Puesto_Control
 
                     ' No row count check is needed here: this reads the same table with the same
                     ' key as the first query, which already returned a row.
-                    TextBoxBovHem.Text = dtset3.Tables(0).Rows(0).Item(0)
-                    TextBoxBovMac.Text = dtset3.Tables(0).Rows(0).Item(1)
-                    TextBoxEquHem.Text = dtset3.Tables(0).Rows(0).Item(2)
-                    TextBoxEquMac.Text = dtset3.Tables(0).Rows(0).Item(3)
-                    TextBoxOviHem.Text = dtset3.Tables(0).Rows(0).Item(4)
-                    TextBoxOviMac.Text = dtset3.Tables(0).Rows(0).Item(5)
-                    TextBoxCapHem.Text = dtset3.Tables(0).Rows(0).Item(6)
-                    TextBoxCapMac.Text = dtset3.Tables(0).Rows(0).Item(7)
-                    TextBoxPorHem.Text = dtset3.Tables(0).Rows(0).Item(8)
-                    TextBoxPorMac.Text = dtset3.Tables(0).Rows(0).Item(9)
-                    TextBoxCamHem.Text = dtset3.Tables(0).Rows(0).Item(10)
-                    TextBoxCamMac.Text = dtset3.Tables(0).Rows(0).Item(11)
-                    TextBoxAves.Text = dtset3.Tables(0).Rows(0).Item(12)
+                    TextBoxBovHem.Text = dtset3.Tables(0).Rows(0).Item(0).ToString
+                    TextBoxBovMac.Text = dtset3.Tables(0).Rows(0).Item(1).ToString
+                    TextBoxEquHem.Text = dtset3.Tables(0).Rows(0).Item(2).ToString
+                    TextBoxEquMac.Text = dtset3.Tables(0).Rows(0).Item(3).ToString
+                    TextBoxOviHem.Text = dtset3.Tables(0).Rows(0).Item(4).ToString
+                    TextBoxOviMac.Text = dtset3.Tables(0).Rows(0).Item(5).ToString
+                    TextBoxCapHem.Text = dtset3.Tables(0).Rows(0).Item(6).ToString
+                    TextBoxCapMac.Text = dtset3.Tables(0).Rows(0).Item(7).ToString
+                    TextBoxPorHem.Text = dtset3.Tables(0).Rows(0).Item(8).ToString
+                    TextBoxPorMac.Text = dtset3.Tables(0).Rows(0).Item(9).ToString
+                    TextBoxCamHem.Text = dtset3.Tables(0).Rows(0).Item(10).ToString
+                    TextBoxCamMac.Text = dtset3.Tables(0).Rows(0).Item(11).ToString
+                    TextBoxAves.Text = dtset3.Tables(0).Rows(0).Item(12).ToString
                 Else
                     ' The site code is the first three characters of the Login site combo, e.g.
                     ' "123" from "123 LIMA". Substring throws if that text is shorter than three
@@ -437,7 +437,7 @@ Partial Public Class Puesto_Control
             adapter.SelectCommand = command
             TextBoxCodSede.Text = Login.ComboBoxSede.Text.Substring(0, 3)
             TextBoxSedeDesc.Text = Login.ComboBoxSede.Text.Substring(4).Trim
-            ' FICHA_ID is unique on the device: the list and the product lines are keyed by it alone.
+            ' FICHA_ID is unique on the device: the list is keyed by it alone.
             TextBoxNFicha.Text = (Val(consultar(coneccionPDA, "SELECT MAX(FICHA_ID) FROM PUESTO_CONTROL_SUP").Rows(0).Item(0).ToString) + 1).ToString
             ' The sede's active checkpoint (agent type 07) and its active specialist, as downloaded.
             TextBoxPControl.Text = ""

@@ -100,7 +100,7 @@ Public Class TransitoGeneral
                 MessageBox.Show("No hay")
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.ToString)
         End Try
 
     End Sub

@@ -18,6 +18,8 @@ Public Class PuestoControlTests
         Reiniciar()
         Validado()
         Certificado("L024010007", "A")
+        ' Fields stored empty read as empty text.
+        Sql(Transito, "UPDATE DEFENSA_TRANSITO SET NUMERO_DESINFECCION = NULL, EQUI_HEMB_TRA = NULL")
         Sql(Transito, "INSERT INTO DEFENSA_PRECINTO VALUES ('024', 'L024010007', 'P-100', '1'), ('024', 'L024010007', 'P-101', '1')")
         Ui(Sub()
                AbrirNuevo()
@@ -74,6 +76,9 @@ Public Class PuestoControlTests
                    .TextBoxTransportista.Text = "ANA MENDOZA SILVA"
                    .RadioButtonPre2.Checked = True
                    .TabControl1.SelectedTab = .TabPage6
+                   ' Editar with no lines shows the error and leaves the form as it was.
+                   .ButtonEditarProd.PerformClick()
+                   Assert.Equal("Agregar", .ButtonAgregarProd.Text)
                    For Each producto In {"CUERO", "LECHE", "QUESO"}
                        .ComboBoxProd.SelectedIndex = .ComboBoxProd.FindString(producto)
                        .TextBoxCanPro.Text = "5"
@@ -141,7 +146,8 @@ Public Class PuestoControlTests
         Reiniciar()
         Validado()
         Certificado("L024010007", "A")
-        Sql(Transito, "INSERT INTO DEFENSA_PRECINTO VALUES ('024', 'L024010007', 'P-100', '1')")
+        ' Another office's seal for the same certificate stays.
+        Sql(Transito, "INSERT INTO DEFENSA_PRECINTO VALUES ('024', 'L024010007', 'P-100', '1'), ('011', 'L024010007', 'P-900', '1')")
         Ui(Sub()
                AbrirNuevo()
                Formas.Puesto_Control.TabControl1.SelectedTab = Formas.Puesto_Control.TabPage2
@@ -157,7 +163,7 @@ Public Class PuestoControlTests
                Formas.Puesto_Control.ComboBoxConclu.SelectedIndex = 0
                Formas.Puesto_Control.MenuItem1.PerformClick()
            End Sub)
-        Assert.Equal({"024|L024010007|P-100|1", "024|L024010007|P-200|1"}, Sql(Transito, "SELECT CODI_SEDE_SED || '|' || NUME_LANVEVIK_TRA || '|' || NUME_PREC_TRA || '|' || PDA FROM DEFENSA_PRECINTO ORDER BY NUME_PREC_TRA").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        Assert.Equal({"024|L024010007|P-100|1", "024|L024010007|P-200|1", "011|L024010007|P-900|1"}, Sql(Transito, "SELECT CODI_SEDE_SED || '|' || NUME_LANVEVIK_TRA || '|' || NUME_PREC_TRA || '|' || PDA FROM DEFENSA_PRECINTO ORDER BY NUME_PREC_TRA").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Sub
 
     <Fact>
@@ -182,6 +188,15 @@ Public Class PuestoControlTests
            End Sub)
         Assert.Equal({"1|011", "2|024"}, Sql(Transito, "SELECT FICHA_ID || '|' || CODI_SEDE_SED FROM PUESTO_CONTROL_SUP ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
         Assert.Equal("011|101|9", Valor(Transito, "SELECT group_concat(CODIGO_SEDE || '|' || CODIGO_PRODUCTO || '|' || CANTIDAD_PRODUCTO) FROM PUESTO_CONTROL_SUP_PRODUCTOS WHERE FICHA_ID = 1"))
+        ' Sede 011 also holds a number 2, as numbering by sede left; saving 024's number 2 keeps its lines.
+        Sql(Transito, "INSERT INTO PUESTO_CONTROL_SUP (FICHA_ID, CODI_SEDE_SED, FICHA_ESTADO, FECHA_INICIO_EJECUCION) VALUES (2, '011', 'ABIERTO', '2026-12-14 00:00:00'); " &
+            "INSERT INTO PUESTO_CONTROL_SUP_PRODUCTOS VALUES ('011', '', 102, 6, '1', 2, 1)")
+        Ui(Sub()
+               Formas.TransitoGeneral.DataGrid1.CurrentRowIndex = 1
+               Formas.TransitoGeneral.Button1.PerformClick()
+               Formas.Puesto_Control.MenuItem1.PerformClick()
+           End Sub)
+        Assert.Equal("011|102|6", Valor(Transito, "SELECT group_concat(CODIGO_SEDE || '|' || CODIGO_PRODUCTO || '|' || CANTIDAD_PRODUCTO) FROM PUESTO_CONTROL_SUP_PRODUCTOS WHERE FICHA_ID = 2"))
     End Sub
 
     <Fact>
