@@ -151,7 +151,11 @@ Public Class Transacciones
             MessageBox.Show(ex.ToString)
             error1 = False
         End Try
-
+        ' Nothing is sent when a table could not be read.
+        If error1 = False Then
+            Cursor.Current = Cursors.Default
+            Exit Sub
+        End If
 
         ini = ini.Replace("][", "}")
         ini = ini.Replace("[", "}")
@@ -348,6 +352,7 @@ Public Class Transacciones
         ComboBox3.Items.Clear()
         Dim sr As New IO.StreamReader("\Archivos de programa\S_Animal\config\tabref_provincia.ini")
         Dim sms As String = sr.ReadToEnd().ToString
+        sr.Close()
 
         sms = sms.Replace("][", "-")
         sms = sms.Replace("[", "")
@@ -972,7 +977,7 @@ Public Class Transacciones
                             End If
                         End If
                     Catch ex2 As Exception
-
+                        contadorErrores = contadorErrores + 1
                     End Try
 
                 End Try
@@ -1142,7 +1147,7 @@ Public Class Transacciones
 
                         End If
                     Catch ex2 As Exception
-
+                        contadorErrores = contadorErrores + 1
                     End Try
 
                 End Try
@@ -1284,7 +1289,7 @@ Public Class Transacciones
 
                         End If
                     Catch ex2 As Exception
-
+                        contadorErrores = contadorErrores + 1
                     End Try
 
                 End Try
