@@ -303,11 +303,11 @@ Partial Public Class BaseLANVEVIK
         If DataGrid1.CurrentRowIndex() = -1 Then
             MessageBox.Show("Seleccione un Registro")
         Else
-            bLANVEVIK()
+            eliminarLANVEVIK()
         End If
     End Sub
 
-    Public Sub bLANVEVIK()
+    Public Sub eliminarLANVEVIK()
         Try
 
             ' These locals hide the form fields of the same names, so deleting leaves the
@@ -930,7 +930,7 @@ Partial Public Class BaseLANVEVIK
         Return sb.ToString()
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOrigenProd.Click
+    Private Sub ButtonOrigenProd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOrigenProd.Click
         ' The red background set in DataGrid1_CurrentCellChanged is the only sign of a missing
         ' origin. Red opens the form to enter it; otherwise the form opens in edit mode.
         If ButtonOrigenProd.BackColor = Color.Red Then

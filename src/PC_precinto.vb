@@ -10,7 +10,7 @@ Public Class PC_precinto
     Public lanvevik As String
     Dim coneccionPDA As String = Login.PDAConeccion
 
-    Private Sub ButtonAgregarPro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAgregarPre.Click
+    Private Sub ButtonAgregarPre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAgregarPre.Click
         Try
             ' Creamos una nueva fila.
             tablaPrecinto.Rows.Add(New Object() {TextBoxPrecinto.Text})

@@ -316,7 +316,7 @@ Partial Public Class Puesto_Control
         End Try
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrecinto.Click
+    Private Sub ButtonPrecinto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrecinto.Click
         PC_precinto.Show()
         PC_precinto.cargar()
         PC_precinto.TextBoxPrecinto.Enabled = True

@@ -342,7 +342,7 @@ Public Class Transacciones
     End Sub
 
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub Transacciones_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Timer1.Interval = 1000
         Timer1.Enabled = True
     End Sub
@@ -1641,7 +1641,7 @@ Public Class Transacciones
         connection.Close()
     End Sub
 
-    Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles Btn_limpiarPDA.Click
+    Private Sub Btn_limpiarPDA_Click(sender As System.Object, e As System.EventArgs) Handles Btn_limpiarPDA.Click
         If MessageBox.Show("Se eliminará permanentemente el registro seleccionado...  " + vbNewLine + "¿DESEA CONTINUAR?", "?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.OK Then
 
             connection.ConnectionString = PDAconnection
@@ -1677,7 +1677,7 @@ Public Class Transacciones
 
     End Sub
 
-    Private Sub PictureBox1_Click_1(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click
         Dim ver_versionpda As Boolean = False
         respuesta = ""
         Dim miBrowser As Net.HttpWebRequest
