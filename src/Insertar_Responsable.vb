@@ -62,8 +62,6 @@ Public Class Insertar_Responsable
                 mensaje = mensaje & "Ingrese el Numero de Documento" & Chr(13) & Chr(10)
             End If
             If mensaje.Length = 0 Then
-                Dim dataSet As New DataSet
-
                 conexion.ConnectionString = PDAconeccion2
 
                 Dim command As System.Data.SqlServerCe.SqlCeCommand = conexion.CreateCommand

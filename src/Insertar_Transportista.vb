@@ -58,7 +58,6 @@ Public Class Insertar_Transportista
                 s += ("Ingrese el Numero de Placa" & vbCrLf)
             End If
             If (s.Length = 0) Then
-                Dim ds As New System.Data.DataSet
                 connection.ConnectionString = PDAconeccion2
                 Dim command As SqlCeCommand = connection.CreateCommand
                 ' The designer sets this title, so the INSERT branch is taken unless Text is
@@ -165,7 +164,6 @@ Public Class Insertar_Transportista
         'InsertarContador
         Dim connection As New SqlCeConnection()
         Try
-            Dim ds As New System.Data.DataSet
             connection.ConnectionString = PDAconeccion2
             Dim command As SqlCeCommand = connection.CreateCommand
             command.Parameters.Clear()

@@ -136,9 +136,7 @@ Public Class LANVEVIK_Pago
 
             'BD de CE usando vb.net
             Dim localcmd As SqlCeCommand
-            Dim localDs As DataSet
             localconnection = New SqlCeConnection
-            localDs = New DataSet
 
             localconnection.ConnectionString = Me.coneccionPDA
 
@@ -182,15 +180,15 @@ Public Class LANVEVIK_Pago
                 ' SECUENCIA is renumbered from 1 on every save. For example, if the middle of
                 ' three rows is removed, the two left are saved as 1 and 2.
                 localcmd.Parameters("@Param3").Value = i + 1
-                localcmd.Parameters("@Param4").Value = CType(tablaPago.Rows(i).Item(0).ToString.Trim, String)
-                localcmd.Parameters("@Param5").Value = CType(tablaPago.Rows(i).Item(1).ToString.Trim, String)
-                localcmd.Parameters("@Param6").Value = CType(tablaPago.Rows(i).Item(3).ToString.Trim, String)
+                localcmd.Parameters("@Param4").Value = tablaPago.Rows(i).Item(0).ToString.Trim
+                localcmd.Parameters("@Param5").Value = tablaPago.Rows(i).Item(1).ToString.Trim
+                localcmd.Parameters("@Param6").Value = tablaPago.Rows(i).Item(3).ToString.Trim
                 ' Val reads only the leading number. "12.50" gives 12.5, "12,50" gives 12 and
                 ' "abc" gives 0.
                 localcmd.Parameters("@Param7").Value = Val(tablaPago.Rows(i).Item(4).ToString.Trim)
                 ' FECH_CREA takes the receipt date column, and cargarDelLANVEVIK maps it back into
                 ' that same column.
-                localcmd.Parameters("@Param8").Value = CType(tablaPago.Rows(i).Item(2).ToString.Trim, String)
+                localcmd.Parameters("@Param8").Value = tablaPago.Rows(i).Item(2).ToString.Trim
                 localcmd.Parameters("@Param9").Value = "1"
                 localcmd.ExecuteNonQuery()
 
@@ -234,7 +232,7 @@ Public Class LANVEVIK_Pago
             'agrego al DataGrid
 
             If dtset.Tables(0).Rows.Count > 0 Then
-                For Me.i = 0 To dtset.Tables(0).Rows.Count - 1
+                For i = 0 To dtset.Tables(0).Rows.Count - 1
                     ' SELECT order is deposit date, slip, receipt number, amount, FECH_CREA, so
                     ' the fields are reordered here to match the grid columns.
                     tablaPago.Rows.Add(New Object() {dtset.Tables(0).Rows(i).Item(0), dtset.Tables(0).Rows(i).Item(1), dtset.Tables(0).Rows(i).Item(4), dtset.Tables(0).Rows(i).Item(2), dtset.Tables(0).Rows(i).Item(3)})

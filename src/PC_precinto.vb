@@ -61,7 +61,6 @@ Public Class PC_precinto
     Public Sub grabar()
         Dim cn As New SqlCeConnection
         Try
-            Dim ds As New DataSet
             cn.ConnectionString = coneccionPDA
             Dim cmm2 As SqlCeCommand = cn.CreateCommand
             cmm2.Parameters.Clear()

@@ -318,13 +318,12 @@ Partial Public Class Puesto_Control
             param = New SqlCeParameter("@Param7", SqlDbType.Int)
             command.Parameters.Add(param)
             connection.Open()
-            Dim n As Object
+            Dim n As Integer
 
-            Dim cPro(), dato2 As String
+            Dim cPro() As String
 
             For n = 0 To tablaProd.Rows.Count - 1
                 command.Prepare()
-                dato2 = tablaProd.Rows(n).Item(0).ToString.Trim
                 ' Column 0 is expected to hold hyphen-separated parts, and the product code is the
                 ' second part. For example, "A-345" or "A-345-B" both give "345". Text with no
                 ' hyphen makes cPro(1) throw.
@@ -441,8 +440,6 @@ Partial Public Class Puesto_Control
     ''' </summary>
     Private Sub ButtonEliminarProd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEliminarProd.Click
         Try
-            Dim cPro() As String
-            cPro = Split(tablaProd.Rows(DataGrid1.CurrentRowIndex).Item(0).ToString, "-")
             tablaProd.Rows(DataGrid1.CurrentRowIndex).Delete()
 
         Catch ex As Exception

@@ -22,7 +22,7 @@ Public Class Transacciones
         command.Connection = connection
         adapter.SelectCommand = command
         Dim fecha As String = System.DateTime.Now.ToString("dd/MM/yy")
-        Dim cadena, respuesta2, respuesta3, enter, sede As String
+        Dim sede As String
         Respuesta = ""
         Dim error1 As Boolean = True
         Dim ini As String = ""
@@ -172,13 +172,8 @@ Public Class Transacciones
             adapter.SelectCommand = command
             command.CommandText = "SELECT * FROM T_RESERVA_CODIGO"
             connection.Open()
-            Dim id_class As New Device_ID.ID
-
             Dim cons = "t=" + ini + "&s=" + sede + "&i=" + Device_ID.ID.ObtenerIDDispositivo.Replace("-", "") + "&c=" + command.ExecuteScalar.ToString()
             connection.Close()
-
-            Dim Tiempoespera As Integer = 0
-            Dim Tiemporespuesta As Integer = 0
 
             Dim info2 As String = ""
             Dim info As String = ""
@@ -224,8 +219,7 @@ Public Class Transacciones
         respuesta = ""
         Cursor.Current = Cursors.WaitCursor
 
-        Dim dir, cadena, dat, total, p1, p2, sede As String
-        Dim str, c, b As String
+        Dim dir, cadena, p2 As String
 
 
         connection.ConnectionString = Login.PDAConeccion2
@@ -387,7 +381,6 @@ Public Class Transacciones
     Private Sub Button5_Click(sender As System.Object, e As System.EventArgs)
         respuesta = ""
         Dim Peso1 As String = ""
-        Dim Peso2 As String = ""
         Dim sr As New IO.StreamReader("\Archivos de programa\S_Animal\config\tab_trazabilidad.ini", System.Text.Encoding.Default)
 
         While Peso1 IsNot Nothing
@@ -462,7 +455,7 @@ Public Class Transacciones
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
         Dim fecha As String = System.DateTime.Now.ToString("dd/MM/yy")
-        Dim cadena, respuesta2, CODIFICAR, CADENA_RESULTADO, ORIGEN, URL_RESULTADO As String
+        Dim ORIGEN As String
         Dim sede As String = ""
         respuesta = ""
         Dim error1 As Boolean = True
@@ -751,7 +744,6 @@ Public Class Transacciones
 
     Private Sub Button6_Click(sender As System.Object, e As System.EventArgs)
         Dim fecha As String = System.DateTime.Now.ToString("dd/MM/yy")
-        Dim cadena, respuesta2, sede As String
         Dim sms As String = ""
         respuesta = ""
         Dim error1 As Boolean = True
