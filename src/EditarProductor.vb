@@ -143,7 +143,7 @@ Public Class EditarProductor
 
         'cargar cbox
 
-        connection.ConnectionString = "Data Source =""\Archivos de programa\S_Animal\elladex_pda.sdf""; Password =""<password>"";"
+        connection.ConnectionString = Login.PDAConeccion2
         command.Connection = connection
         adapter.SelectCommand = command
 
@@ -256,7 +256,7 @@ Public Class EditarProductor
         If mensaje.Length > 0 Then
             MessageBox.Show(mensaje)
         Else
-            connection.ConnectionString = "Data Source =""\Archivos de programa\S_Animal\elladex_pda.sdf""; Password =""<password>"";"
+            connection.ConnectionString = Login.PDAConeccion2
             comando2.Connection = connection
             ' Rows are inserted only when the caption is exactly "Nuevo Productor.". With any
             ' other caption, passing validation just closes the form.

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The lists the certificate and checkpoint forms share, in the item form Puesto_Control reads:
 ''' the name first and the code last, so a code is cut from the end of the trimmed text and an
-''' item is found by the code it ends with. Also the parameterised queries of the new forms.
+''' item is found by the code it ends with. Also the parameterised queries the forms share.
 ''' </summary>
 Public Module Listas
 

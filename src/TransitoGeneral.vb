@@ -9,7 +9,7 @@ Public Class TransitoGeneral
     Private command As New SqlCeCommand
     Private dtset As New DataSet
     Private i As Integer
-    Dim coneccionPDA As String = "Data Source =""\Archivos de programa\Transito\elladex_transito.sdf""; Password =""<password>"";"
+    Dim coneccionPDA As String = Login.PDAConeccion
 
     Private Sub ButtonNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNuevo.Click
         My.Forms.Puesto_Control.Show()
